@@ -189,7 +189,7 @@ Partial Public Class mFrmSYOHN_Get
                 gudt項目Data(intNo).mlngInitFrom = CLng(strData(13))
                 gudt項目Data(intNo).mlngInitTo = CLng(strData(14))
             End If
-            gudt項目Data(intNo).mintWelvolorMaxByte = CInt(strData(15))
+            gudt項目Data(intNo).mintNnsMaxByte = CInt(strData(15))
             gudt項目Data(intNo).mintCopyFlag = CInt(strData(16))
             gudt項目Data(intNo).mstrMemo1 = strData(17)
             gudt項目Data(intNo).mstrMemo2 = strData(18)
