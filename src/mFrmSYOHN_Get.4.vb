@@ -365,7 +365,7 @@ Partial Public Class mFrmSYOHN_Get
             Case 15
                 If CInt(txtレポートF.Text) = 0 And CInt(txtレポートT.Text) >= 9999 Then
                 Else
-                    strSQL = " AND Y.REPOT　 BETWEEN " & Format(CInt(txtレポートF.Text), "0") & " AND " & Format(CInt(txtレポートT.Text), "0")
+                    strSQL = " AND Y.REPOT BETWEEN " & Format(CInt(txtレポートF.Text), "0") & " AND " & Format(CInt(txtレポートT.Text), "0")
                 End If
 
         End Select

@@ -88,7 +88,7 @@ Partial Public Class mFrmSYOHN_Get
 
         Select Case ModSYOHN_Get_Main.gintDispSort_08
             Case 1  '//コード順
-                Call SubCboBox_Sort(ModSYOHN_Get_Main.gdtbClass)
+                Call SubCboBox_Sort(ModSYOHN_Get_Main.gdtbSiire)
 
         End Select
         Call subCbo仕入FT_Set()
@@ -99,7 +99,7 @@ Partial Public Class mFrmSYOHN_Get
 
         Select Case ModSYOHN_Get_Main.gintDispSort_1308
             Case 1  '//コード順
-                Call SubCboBox_Sort(ModSYOHN_Get_Main.gdtbClass)
+                Call SubCboBox_Sort(ModSYOHN_Get_Main.gdtbColor)
 
         End Select
         Call subCboカラーFT_Set()

@@ -439,7 +439,7 @@ Partial Public Class mFrmSYOHN_Get
                     gobjCommDB.mcnnMate.Close()
                 End If
                 ' False tells the caller that nothing was chosen.
-                mblnOutFlag = False
+                gblnOutFlag = False
                 Me.Close()
                 Exit Sub
             Case 3
