@@ -1,0 +1,87 @@
+' Test helper: the stand-in database and the INI files as each test starts them. The masters are
+' written once (the screen loads them once a process); products and SNAME 999 settings each test.
+Imports System.Data.Common
+Imports System.IO
+Imports Xunit
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Friend Module Db
+    Public ReadOnly IniFolder As String = Path.Combine(Application.StartupPath, "INI")
+    Private ReadOnly strCommDB As String = File.ReadAllText(Path.Combine(IniFolder, "CommDB.xml"))
+    Private cnn As DbConnection
+
+    Public Sub Exec(ByVal strSQL As String, ByVal ParamArray values() As Object)
+        If cnn Is Nothing Then
+            Dim objCommDB As New clsCommDB.mclsCommDB With {.mstrPATH = Application.StartupPath}
+            objCommDB.pfc共通開始(Nothing)
+            objCommDB.pfcDBOpen()
+            cnn = objCommDB.mcnnMate
+            subMasters()
+        End If
+        Using cmd As DbCommand = cnn.CreateCommand()
+            cmd.CommandText = strSQL
+            For i As Integer = 0 To values.Length - 1
+                Dim prm As DbParameter = cmd.CreateParameter()
+                prm.ParameterName = "@P" & i
+                prm.Value = values(i)
+                cmd.Parameters.Add(prm)
+            Next
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>Code order differs from name order in every list.</summary>
+    Private Sub subMasters()
+        For Each strTable As String In {"TENPO", "BUMON", "BUNRUI", "MAKER", "CLASS", "SIIRE", "SNAME", "HINBAN"}
+            Exec("DELETE FROM " & strTable)
+        Next
+        Exec("INSERT INTO TENPO VALUES (1,1,'さくら店'),(1,2,'あおば店'),(1,3,'かえで店'),(2,1,'別会社店')")
+        Exec("INSERT INTO BUNRUI VALUES (1,1,'食品'),(1,2,'衣料')")
+        Exec("INSERT INTO BUMON VALUES (1,10,'青果',1),(1,11,'鮮魚',1),(1,20,'紳士服',2)")
+        Exec("INSERT INTO MAKER VALUES (1,100,'やまだ製菓'),(1,200,'いとう衣料')")
+        Exec("INSERT INTO CLASS VALUES (1,5,'特選'),(1,6,'一般')")
+        Exec("INSERT INTO SIIRE VALUES (1,7000,'とうきょう問屋'),(1,8000,'おおさか商事')")
+        Exec("INSERT INTO SNAME VALUES (1,8,1,'赤',0),(1,8,2,'青',0),(1,6,1,'S',0),(1,6,2,'M',0)")
+        Exec("INSERT INTO HINBAN VALUES (1,100,'A-1','キャンディ'),(1,200,'B-9','シャツ'),(1,200,'A-1','シャツA')")
+    End Sub
+
+    ''' <summary>Four products: りんごジュース in stores 1 and 2, 紳士シャツ, みかん (maker and supplier without a master row) and ジョン's.</summary>
+    Public Sub Reset()
+        File.WriteAllText(Path.Combine(IniFolder, "CommDB.xml"), strCommDB)
+        File.Delete(Path.Combine(IniFolder, "SYOHN_GET.xml"))
+        Exec("DELETE FROM SYOHN")
+        Exec("DELETE FROM SNAME WHERE MAIN = 999")
+        Product(1, 4901234567890, "りんごジュース", 10, 100, 5, 7000, 1, 0, "A-1", 20240105, 3)
+        Product(2, 4901234567890, "りんごジュース2", 10, 100, 5, 7000, 1, 0, "A-1", 20240105, 3)
+        Product(1, 4909999999999, "紳士シャツ", 20, 200, 6, 8000, 2, 2, "B-9", 20231201, 5)
+        Product(2, 4900000000001, "みかん", 11, 999, 5, 9999, 0, 0, "", 20240301, 0)
+        Product(3, 4500000000002, "ジョン's", 11, 100, 6, 7000, 2, 1, "A-1", 20240615, 9)
+    End Sub
+
+    Public Sub Product(ByVal intTenpo As Integer, ByVal lngCD As Long, ByVal strNM As String, ByVal intBumon As Integer, ByVal intMaker As Integer,
+                       ByVal intClass As Integer, ByVal intSiire As Integer, ByVal intColor As Integer, ByVal intSize As Integer,
+                       ByVal strHinban As String, ByVal intDate As Integer, ByVal intRepot As Integer)
+        Exec("INSERT INTO SYOHN (KAISYA,TENPO,CD,NM,BUMON,MAKER,CLASS,SIIRE,COLONO,SIZENO,TANABAN,SIRTAX,URITAX,HINBAN,SETDATE,MIX,DKINS,DKIN,UKINS,UKIN,COLOR,SSIZE,REPOT) " &
+             "VALUES (1,@P0,@P1,@P2,@P3,@P4,@P5,@P6,@P7,@P8,12,0,1,@P9,@P10,0,1050,1000,1234567,1200000,'赤','M',@P11)",
+             intTenpo, lngCD, strNM, intBumon, intMaker, intClass, intSiire, intColor, intSize, strHinban, intDate, intRepot)
+    End Sub
+
+    ''' <summary>A program switch in SNAME 999.</summary>
+    Public Sub Setting(ByVal intSub As Integer, ByVal decValue As Decimal)
+        Exec("INSERT INTO SNAME VALUES (1, 999, @P0, '', @P1)", intSub, decValue)
+    End Sub
+
+    ''' <summary>Replaces one setting of INI\CommDB.xml.</summary>
+    Public Sub CommDB(ByVal strElement As String, ByVal strValue As String)
+        File.WriteAllText(Path.Combine(IniFolder, "CommDB.xml"),
+                          Text.RegularExpressions.Regex.Replace(strCommDB, "<" & strElement & ">[^<]*<", "<" & strElement & ">" & strValue & "<"))
+    End Sub
+End Module
+
+''' <summary>Every test starts from the same database and INI files.</summary>
+Public MustInherit Class ScreenTest
+    Protected Sub New()
+        Db.Reset()
+    End Sub
+End Class

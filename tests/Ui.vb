@@ -1,0 +1,196 @@
+' Test helper: runs the search screen on an STA thread with a real message loop, and from the test
+' thread does what a user does to it: keys and typing (posted to the focused control, so they pass
+' the form's KeyPreview and the boxes' own checks), focus moves, clicks, and answers to message boxes.
+Imports System.Reflection
+Imports System.Threading
+Imports frmSYOHN_get
+
+Friend NotInheritable Class Ui
+    Implements IDisposable
+
+    Private Shared ReadOnly PostMessage As MethodInfo = fncPostMessage()
+    Private Const WM_KEYDOWN As Integer = &H100, WM_KEYUP As Integer = &H101, WM_CHAR As Integer = &H102
+
+    Private ReadOnly thrUi As Thread
+    Private ReadOnly evtReady As New ManualResetEventSlim
+    Private ctlMarshal As Control
+    Private exFailure As Exception
+    Public Form As mFrmSYOHN_Get
+
+    Private Shared Function fncPostMessage() As MethodInfo
+        Dim asm As Assembly = GetType(Form).Assembly
+        Dim typMsg As Type = asm.GetType("System.Windows.Forms.Msg")
+        Return asm.GetType("System.Windows.Forms.XplatUI").GetMethod("PostMessage", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public,
+                                                                      Nothing, {GetType(IntPtr), typMsg, GetType(IntPtr), GetType(IntPtr)}, Nothing)
+    End Function
+
+    ''' <summary>Starts the program as its Sub Main does, or, with caller, as a calling program's dialog.</summary>
+    Private Sub New(ByVal caller As Action(Of mFrmSYOHN_Get))
+        thrUi = New Thread(Sub()
+                               Try
+                                   ctlMarshal = New Control
+                                   Dim h As IntPtr = ctlMarshal.Handle
+                                   AddHandler Application.Idle, AddressOf subIdle
+                                   If caller Is Nothing Then
+                                       mFrmSYOHN_Get.Main()
+                                   Else
+                                       Form = New mFrmSYOHN_Get
+                                       caller(Form)
+                                       Form.ShowDialog()
+                                   End If
+                               Catch ex As Exception
+                                   exFailure = ex
+                               Finally
+                                   RemoveHandler Application.Idle, AddressOf subIdle
+                                   evtReady.Set()
+                               End Try
+                           End Sub)
+        thrUi.SetApartmentState(ApartmentState.STA)
+        thrUi.IsBackground = True
+        thrUi.Start()
+        evtReady.Wait(TimeSpan.FromSeconds(30))
+        Settle()
+    End Sub
+
+    Public Shared Function Main() As Ui
+        Return New Ui(Nothing)
+    End Function
+
+    Public Shared Function Caller(ByVal setup As Action(Of mFrmSYOHN_Get)) As Ui
+        Return New Ui(setup)
+    End Function
+
+    ''' <summary>The screen is ready once it shows, or once a message box waits for an answer.</summary>
+    Private Sub subIdle(ByVal sender As Object, ByVal e As EventArgs)
+        For Each frm As Form In Application.OpenForms
+            If TypeOf frm Is mFrmSYOHN_Get AndAlso frm.Visible Then Form = CType(frm, mFrmSYOHN_Get)
+            If frm.Visible AndAlso (TypeOf frm Is mFrmSYOHN_Get OrElse frm.GetType().Name = "MessageBoxForm") Then evtReady.Set()
+        Next
+    End Sub
+
+    ''' <summary>True once the screen's message loop has ended (the program or dialog is over).</summary>
+    Public Function Ended(Optional ByVal intSeconds As Integer = 10) As Boolean
+        Return thrUi.Join(TimeSpan.FromSeconds(intSeconds))
+    End Function
+
+    ''' <summary>Runs act on the screen's thread without waiting for it, then lets the screen settle.</summary>
+    Public Sub Run(ByVal act As Action)
+        If thrUi.IsAlive Then ctlMarshal.BeginInvoke(act)
+        Settle()
+    End Sub
+
+    ''' <summary>Reads a value on the screen's thread.</summary>
+    Public Function Read(Of T)(ByVal fnc As Func(Of T)) As T
+        Return CType(ctlMarshal.Invoke(fnc), T)
+    End Function
+
+    ''' <summary>Waits until the messages sent so far have been handled (or a modal box waits for an answer).</summary>
+    Public Sub Settle()
+        For i As Integer = 1 To 3
+            If Not thrUi.IsAlive Then Exit Sub
+            Dim ar As IAsyncResult = ctlMarshal.BeginInvoke(New Action(Sub() Return))
+            While Not ar.AsyncWaitHandle.WaitOne(50)
+                If Not thrUi.IsAlive Then Exit Sub
+            End While
+            Thread.Sleep(20)
+        Next
+    End Sub
+
+    Public Function Find(Of T As Control)(ByVal strName As String) As T
+        Return CType(Form.Controls.Find(strName, True)(0), T)
+    End Function
+
+    Public Function Text(ByVal strName As String) As String
+        Return Read(Function() Find(Of Control)(strName).Text)
+    End Function
+
+    Public Sub Focus(ByVal strName As String)
+        Run(Sub() Find(Of Control)(strName).Focus())
+    End Sub
+
+    ''' <summary>The control that has the focus in the topmost open window.</summary>
+    Private Shared Function fncFocused() As Control
+        Dim frmTop As Form = Application.OpenForms(Application.OpenForms.Count - 1)
+        Dim ctl As Control = frmTop
+        While TypeOf ctl Is ContainerControl AndAlso CType(ctl, ContainerControl).ActiveControl IsNot Nothing
+            ctl = CType(ctl, ContainerControl).ActiveControl
+        End While
+        Return ctl
+    End Function
+
+    Private Shared Sub subPost(ByVal ctl As Control, ByVal intMsg As Integer, ByVal intParam As Integer)
+        PostMessage.Invoke(Nothing, {ctl.Handle, [Enum].ToObject(PostMessage.GetParameters()(1).ParameterType, intMsg), New IntPtr(intParam), IntPtr.Zero})
+    End Sub
+
+    ''' <summary>Presses keys on the keyboard, one after another.</summary>
+    Public Sub Key(ByVal ParamArray keys() As Keys)
+        For Each k As Keys In keys
+            Run(Sub()
+                    Dim ctl As Control = fncFocused()
+                    subPost(ctl, WM_KEYDOWN, k)
+                    subPost(ctl, WM_KEYUP, k)
+                End Sub)
+        Next
+    End Sub
+
+    ''' <summary>Types text into the focused control, a character at a time.</summary>
+    Public Sub Type(ByVal strText As String)
+        Run(Sub()
+                Dim ctl As Control = fncFocused()
+                For Each c As Char In strText
+                    subPost(ctl, WM_CHAR, AscW(c))
+                Next
+            End Sub)
+    End Sub
+
+    ''' <summary>Clicks function key intKey of the panel with the mouse.</summary>
+    Public Sub Click(ByVal intKey As Integer)
+        Run(Sub()
+                For Each ctl As Control In Find(Of Control)("CntFP").Controls
+                    If TypeOf ctl Is Button AndAlso CInt(ctl.Tag) = intKey Then CType(ctl, Button).PerformClick()
+                Next
+            End Sub)
+    End Sub
+
+    ''' <summary>Waits for a message box, answers it and returns its text.</summary>
+    Public Function Answer(Optional ByVal result As DialogResult = DialogResult.OK) As String
+        For i As Integer = 1 To 200
+            Dim frmBox As Form = Read(Function() Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.GetType().Name = "MessageBoxForm"))
+            If frmBox IsNot Nothing Then
+                Dim strText As String = Read(Function() CStr(frmBox.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frmBox)))
+                Run(Sub() frmBox.DialogResult = result)
+                Return strText
+            End If
+            Thread.Sleep(50)
+        Next
+        Throw New TimeoutException("no message box appeared")
+    End Function
+
+    ''' <summary>The master lookup dialog, once it is open.</summary>
+    Public Function Dialog() As frmMASTER_GET.mfrmMASTER_GET
+        For i As Integer = 1 To 200
+            Dim frm As Form = Read(Function() Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) TypeOf f Is frmMASTER_GET.mfrmMASTER_GET AndAlso f.Visible))
+            If frm IsNot Nothing Then Return CType(frm, frmMASTER_GET.mfrmMASTER_GET)
+            Thread.Sleep(50)
+        Next
+        Throw New TimeoutException("the master dialog did not open")
+    End Function
+
+    ''' <summary>The rows of a grid as text, one string of its cells (joined by |) a row.</summary>
+    Public Function Rows(ByVal dgv As DataGridView) As String()
+        Return Read(Function() dgv.Rows.Cast(Of DataGridViewRow)().Select(
+                        Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell)().Select(Function(c) CStr(c.FormattedValue)))).ToArray())
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If thrUi.IsAlive Then
+            ctlMarshal.BeginInvoke(New Action(Sub()
+                                                  For Each frm As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
+                                                      frm.Close()
+                                                  Next
+                                              End Sub))
+            thrUi.Join(TimeSpan.FromSeconds(10))
+        End If
+        If exFailure IsNot Nothing Then Throw New Exception("the screen failed", exFailure)
+    End Sub
+End Class
