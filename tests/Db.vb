@@ -79,9 +79,52 @@ Friend Module Db
     End Sub
 End Module
 
-''' <summary>Every test starts from the same database and INI files.</summary>
+''' <summary>Every test starts from the same database and INI files; a connection lent to the screen is closed after it.</summary>
 Public MustInherit Class ScreenTest
+    Implements IDisposable
+    Private objLent As clsCommDB.mclsCommDB
+
     Protected Sub New()
         Db.Reset()
     End Sub
+
+    ''' <summary>A calling program's own open session, as the README's example opens it.</summary>
+    Protected Function Borrowed() As clsCommDB.mclsCommDB
+        objLent = New clsCommDB.mclsCommDB With {.mstrPATH = Application.StartupPath}
+        objLent.pfc共通開始(Nothing)
+        objLent.pfcDBOpen()
+        Return objLent
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If objLent IsNot Nothing Then objLent.mcnnMate.Close()
+    End Sub
 End Class
+
+''' <summary>Rows of INI\SYOHN_GET.xml that the tests switch on, in the definition's own field order.</summary>
+Friend Module Rows
+    Public Const クラス As String = "Dummy,クラス*:,0001,004,0012,0122,0007,0001,0023,00000,0000, ,000000001,0,9999,4,00000001,クラスを設定してください。, ,"
+    Public Const 登録日付 As String = "Dummy,登録日付 :,0001,005,0012,0142,0008,0001,0000,00000,0000, ,000000001,0,99999999,10,00000001,登録日付を設定してください。, ,"
+    Public Const レポート As String = "Dummy,レポート :,0001,015,0012,0162,0009,0001,0000,00000,0000, ,000000001,0,9999,4,00000001,レポートを設定してください。, ,"
+    Public Const カラー番号 As String = "Dummy,カラー番号*:,0001,010,0012,0182,0010,0001,1308,00000,0000, ,000000001,0,9999,4,00000001,カラー番号を設定してください。, ,"
+    Public Const サイズ番号 As String = "Dummy,サイズ番号*:,0001,011,0012,0202,0011,0001,1306,00000,0000, ,000000001,0,9999,4,00000001,サイズ番号を設定してください。, ,"
+    Public Const 品番 As String = "Dummy,品番 :,0001,014,0012,0222,0012,0001,0030,00000,0000, ,000000001, ,zzzzzzzzzzzzzzz,15,00000001,品番を設定してください。, ,"
+
+    ''' <summary>Replaces rows of the definition file, which a first start writes with the defaults when it is missing.</summary>
+    Public Sub Definition(ByVal ParamArray pairs() As String)
+        Dim strFile As String = IO.Path.Combine(Db.IniFolder, "SYOHN_GET.xml")
+        If Not IO.File.Exists(strFile) Then
+            Using ui As Ui = Ui.Main()
+                ui.Key(Keys.F1)
+                ui.Ended()
+            End Using
+        End If
+        Dim sjis As Text.Encoding = Text.Encoding.GetEncoding("Shift_JIS")
+        Dim strXml As String = IO.File.ReadAllText(strFile, sjis)
+        For i As Integer = 0 To pairs.Length - 1 Step 2
+            Dim strValue As String = pairs(i + 1)
+            strXml = Text.RegularExpressions.Regex.Replace(strXml, "<" & pairs(i) & ">[^<]*<", Function(m) "<" & pairs(i) & ">" & strValue & "<")
+        Next
+        IO.File.WriteAllText(strFile, strXml, sjis)
+    End Sub
+End Module

@@ -2,6 +2,7 @@
 ' thread does what a user does to it: keys and typing (posted to the focused control, so they pass
 ' the form's KeyPreview and the boxes' own checks), focus moves, clicks, and answers to message boxes.
 Imports System.Reflection
+Imports System.Diagnostics
 Imports System.Threading
 Imports frmSYOHN_get
 
@@ -150,6 +151,19 @@ Friend NotInheritable Class Ui
                     If TypeOf ctl Is Button AndAlso CInt(ctl.Tag) = intKey Then CType(ctl, Button).PerformClick()
                 Next
             End Sub)
+    End Sub
+
+    ''' <summary>Opens a drop-down list with the mouse and clicks its entry intIndex (X pointer events, as a user's).</summary>
+    Public Sub Choose(ByVal strCombo As String, ByVal intIndex As Integer)
+        Dim cbo As ComboBox = Find(Of ComboBox)(strCombo)
+        subMouse(Read(Function() cbo.PointToScreen(New Drawing.Point(cbo.Width - 5, cbo.Height \ 2))))
+        subMouse(Read(Function() cbo.PointToScreen(New Drawing.Point(cbo.Width - 10, cbo.Height + cbo.ItemHeight * intIndex + cbo.ItemHeight \ 2 + 2))))
+    End Sub
+
+    Private Sub subMouse(ByVal pt As Drawing.Point)
+        Process.Start("xdotool", "mousemove --sync " & pt.X & " " & pt.Y & " click 1").WaitForExit()
+        Thread.Sleep(200)
+        Settle()
     End Sub
 
     ''' <summary>Waits for a message box, answers it and returns its text.</summary>
