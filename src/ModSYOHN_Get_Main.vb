@@ -4,7 +4,7 @@ Option Explicit On
 ''' The search screen's shared state: the common session and data-access objects, the master tables
 ''' behind the lists, the settings from INI\CommDB.xml and SNAME, the screen definition and the result.
 ''' </summary>
-Module ModSYOHN_Get_Main
+Public Module ModSYOHN_Get_Main
 
     ' 共通・データアクセス
     Public gobjCommDB As New clsCommDB.mclsCommDB

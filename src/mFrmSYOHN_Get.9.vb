@@ -21,6 +21,11 @@ Partial Public Class mFrmSYOHN_Get
         mintMax_項目 = C_メーカーF
 
         InitializeComponent()
+        ' The lists are only picked from. As DropDownList they have no edit box, whose 20-pixel
+        ' width makes Mono's ComboBox spin for ever when the form closes after a choice.
+        For Each cbo As ComboBox In pnlHead.Controls.OfType(Of ComboBox)()
+            cbo.DropDownStyle = ComboBoxStyle.DropDownList
+        Next
 
         ' This overrides the False set before InitializeComponent. Shown copies it to the grid.
         mblnMultiSelect = True

@@ -25,8 +25,10 @@ Namespace clsSNAME
             Return True
         End Function
 
-        ''' <summary>VALUE1 of the row named by mudtSNAME(0) into its mdecVALUE1; False when there is no such row.</summary>
+        ''' <summary>VALUE1 of the row named by mudtSNAME(0) into its mdecVALUE1; False when there is no such row or no open connection.</summary>
         Public Function fncその他名_get() As Boolean
+            ' The screen reads its switches on after it has closed itself (and its connection) over a broken definition file.
+            If mcnnMate.State <> ConnectionState.Open Then Return False
             With mudtSNAME(0)
                 Using cmd As DbCommand = fncCommand(mcnnMate, "SELECT NVL(VALUE1, 0) FROM SNAME WHERE KAISYA = @P0 AND MAIN = @P1 AND SUB = @P2", .mintKAISYA, .mintMAIN, .mlngSUB)
                     Dim objValue As Object = cmd.ExecuteScalar()

@@ -2,6 +2,7 @@
 ' from the stand-in database, for company mintInKaisya, from which the user picks one.
 Imports System.Data.Common
 Imports System.Drawing
+Imports System.Reflection
 Imports System.Windows.Forms
 
 Namespace frmMASTER_GET
@@ -46,6 +47,13 @@ Namespace frmMASTER_GET
             AddHandler btnOK.Click, Sub() subChoose()
             AddHandler dgvList.CellDoubleClick, Sub(s, e) If e.RowIndex >= 0 Then subChoose()
         End Sub
+
+        ''' <summary>This library's own version, which the caller checks (Mono's Control.ProductVersion reads the program's).</summary>
+        Public Shadows ReadOnly Property ProductVersion As String
+            Get
+                Return GetType(mfrmMASTER_GET).Assembly.GetCustomAttribute(Of AssemblyInformationalVersionAttribute)().InformationalVersion
+            End Get
+        End Property
 
         ''' <summary>Each time the dialog shows, the list is read again from the In members and nothing is chosen yet.</summary>
         Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)

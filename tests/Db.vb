@@ -122,8 +122,8 @@ Friend Module Rows
         Dim sjis As Text.Encoding = Text.Encoding.GetEncoding("Shift_JIS")
         Dim strXml As String = IO.File.ReadAllText(strFile, sjis)
         For i As Integer = 0 To pairs.Length - 1 Step 2
-            Dim strValue As String = pairs(i + 1)
-            strXml = Text.RegularExpressions.Regex.Replace(strXml, "<" & pairs(i) & ">[^<]*<", Function(m) "<" & pairs(i) & ">" & strValue & "<")
+            Dim strElement As String = pairs(i), strValue As String = pairs(i + 1)
+            strXml = Text.RegularExpressions.Regex.Replace(strXml, "<" & strElement & ">[^<]*<", Function(m) "<" & strElement & ">" & strValue & "<")
         Next
         IO.File.WriteAllText(strFile, strXml, sjis)
     End Sub

@@ -76,7 +76,7 @@ Public Class JobTests
     <Fact>
     Public Sub DropDown_AChoiceFillsCodeAndName()
         Using ui As Ui = Ui.Main()
-            ui.Choose("cbo仕入F", 1)
+            ui.Choose("cbo仕入F", "おおさか商事")
             Assert.Equal("8000", ui.Text("txt仕入F"))
             Assert.Equal("おおさか商事", ui.Text("lbl仕入F"))
         End Using

@@ -153,15 +153,24 @@ Friend NotInheritable Class Ui
             End Sub)
     End Sub
 
-    ''' <summary>Opens a drop-down list with the mouse and clicks its entry intIndex (X pointer events, as a user's).</summary>
-    Public Sub Choose(ByVal strCombo As String, ByVal intIndex As Integer)
+    ''' <summary>Opens a drop-down list with the mouse and clicks the entry strName (X pointer events, as a user's).</summary>
+    Public Sub Choose(ByVal strCombo As String, ByVal strName As String)
         Dim cbo As ComboBox = Find(Of ComboBox)(strCombo)
+        Dim intIndex As Integer = Read(Function() cbo.Items.Cast(Of DataRowView)().ToList().FindIndex(Function(r) CStr(r("NM")) = strName))
         subMouse(Read(Function() cbo.PointToScreen(New Drawing.Point(cbo.Width - 5, cbo.Height \ 2))))
         subMouse(Read(Function() cbo.PointToScreen(New Drawing.Point(cbo.Width - 10, cbo.Height + cbo.ItemHeight * intIndex + cbo.ItemHeight \ 2 + 2))))
     End Sub
 
-    Private Sub subMouse(ByVal pt As Drawing.Point)
-        Process.Start("xdotool", "mousemove --sync " & pt.X & " " & pt.Y & " click 1").WaitForExit()
+    ''' <summary>Double-clicks the first cell of a grid's row intRow with the mouse.</summary>
+    Public Sub DoubleClick(ByVal dgv As DataGridView, ByVal intRow As Integer)
+        subMouse(Read(Function()
+                          Dim rct As Drawing.Rectangle = dgv.GetCellDisplayRectangle(0, intRow, False)
+                          Return dgv.PointToScreen(New Drawing.Point(rct.X + rct.Width \ 2, rct.Y + rct.Height \ 2))
+                      End Function), "--repeat 2 ")
+    End Sub
+
+    Private Sub subMouse(ByVal pt As Drawing.Point, Optional ByVal strRepeat As String = "")
+        Process.Start("xdotool", "mousemove --sync " & pt.X & " " & pt.Y & " click " & strRepeat & "1").WaitForExit()
         Thread.Sleep(200)
         Settle()
     End Sub
@@ -196,15 +205,31 @@ Friend NotInheritable Class Ui
                         Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell)().Select(Function(c) CStr(c.FormattedValue)))).ToArray())
     End Function
 
+    ''' <summary>The JAN codes (first column) of the result grid.</summary>
+    Public Function Jans() As String()
+        Return Rows(Find(Of DataGridView)("dgvDisplay")).Select(Function(r) r.Split("|"c)(0)).ToArray()
+    End Function
+
+    ''' <summary>Selects all of a box, deletes it and types strText into it, as a user does.</summary>
+    Public Sub Enter(ByVal strBox As String, ByVal strText As String)
+        Run(Sub()
+                Find(Of TextBox)(strBox).Focus()
+                Find(Of TextBox)(strBox).SelectAll()
+            End Sub)
+        Key(Keys.Back)
+        Type(strText)
+    End Sub
+
+    ''' <summary>Closes what is still open, the topmost window first, as a user does.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        If thrUi.IsAlive Then
+        For i As Integer = 1 To 20
+            If thrUi.Join(TimeSpan.FromMilliseconds(100)) Then Exit For
             ctlMarshal.BeginInvoke(New Action(Sub()
-                                                  For Each frm As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
-                                                      frm.Close()
-                                                  Next
+                                                  If Application.OpenForms.Count > 0 Then Application.OpenForms(Application.OpenForms.Count - 1).Close()
                                               End Sub))
-            thrUi.Join(TimeSpan.FromSeconds(10))
-        End If
+            thrUi.Join(TimeSpan.FromMilliseconds(400))
+        Next
+        If thrUi.IsAlive Then Throw New TimeoutException("the screen did not close")
         If exFailure IsNot Nothing Then Throw New Exception("the screen failed", exFailure)
     End Sub
 End Class
