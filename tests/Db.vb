@@ -8,8 +8,15 @@ Imports Xunit
 
 Friend Module Db
     Public ReadOnly IniFolder As String = Path.Combine(Application.StartupPath, "INI")
-    Private ReadOnly strCommDB As String = File.ReadAllText(Path.Combine(IniFolder, "CommDB.xml"))
+    Private ReadOnly strCommDB As String = fncCommDB_Original()
     Private cnn As DbConnection
+
+    ''' <summary>INI\CommDB.xml as built, kept aside on the first run so that a run cut short can't leave a test's change behind.</summary>
+    Private Function fncCommDB_Original() As String
+        Dim strOriginal As String = Path.Combine(IniFolder, "CommDB.xml.original")
+        If Not File.Exists(strOriginal) Then File.Copy(Path.Combine(IniFolder, "CommDB.xml"), strOriginal)
+        Return File.ReadAllText(strOriginal)
+    End Function
 
     Public Sub Exec(ByVal strSQL As String, ByVal ParamArray values() As Object)
         If cnn Is Nothing Then
@@ -19,13 +26,9 @@ Friend Module Db
             cnn = objCommDB.mcnnMate
             subMasters()
         End If
-        Using cmd As DbCommand = cnn.CreateCommand()
-            cmd.CommandText = strSQL
+        Using cmd As New MySqlConnector.MySqlCommand(strSQL, CType(cnn, MySqlConnector.MySqlConnection))
             For i As Integer = 0 To values.Length - 1
-                Dim prm As DbParameter = cmd.CreateParameter()
-                prm.ParameterName = "@P" & i
-                prm.Value = values(i)
-                cmd.Parameters.Add(prm)
+                cmd.Parameters.AddWithValue("@P" & i, values(i))
             Next
             cmd.ExecuteNonQuery()
         End Using

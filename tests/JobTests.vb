@@ -52,6 +52,10 @@ Public Class JobTests
     <Fact>
     Public Sub Cancel_F3_GoesBackToTheCriteria_Exit_F1_ChoosesNothing()
         Using ui As Ui = Ui.Main()
+            ui.Key(Keys.F11, Keys.F12)
+            Assert.True(ui.Form.blnOutFLAG)
+        End Using
+        Using ui As Ui = Ui.Main()
             ui.Key(Keys.F11)
             Assert.True(ui.Read(Function() ui.Find(Of DataGridView)("dgvDisplay").Visible))
             ui.Key(Keys.F3)

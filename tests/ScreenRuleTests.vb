@@ -73,6 +73,15 @@ Public Class DefinitionTests
     End Sub
 
     <Fact>
+    Public Sub ARowsByteLimit_BoundsItsBox()
+        Definition("Xml商品名", "Dummy,商品名 :,0001,008,0012,0107,0006,0001,0000,00000,0000, ,000000000,0,0,10,00000001,商品名を設定してください。, ,")
+        Using ui As Ui = Ui.Main()
+            ui.Enter("txt商品名", "りんごジュース")
+            Assert.Equal("りんごジュ", ui.Text("txt商品名"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ACustomFile_MovesHidesAndShowsRowsAndColumns()
         Definition("Xml店舗", "Dummy,店舗*:,0001,001,0012,0100,0001,0001,0003,00000,0000, ,000000001,0,99999,5,00000000,店舗を設定してください。, ,",
                    "xml仕入先", "Dummy,仕入*:,0000,009,0012,0062,0004,0001,0008,00000,0000, ,000000001,0,999999,6,00000000,仕入先を設定してください。, ,",
