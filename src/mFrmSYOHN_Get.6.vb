@@ -588,7 +588,7 @@ Partial Public Class mFrmSYOHN_Get
                         txt商品名.NnsMaxByte = gudt項目Data(i).mintNnsMaxByte
                         txt商品名.MaxLength = gudt項目Data(i).mintNnsMaxByte
 
-                        txt商品名.Tag = C_商品番号F
+                        txt商品名.Tag = C_商品名F
 
                         If intStartLine > txt商品名.Top Then intStartLine = txt商品名.Top
                         If intEndLine < txt商品名.Top + txt商品名.Height = True Then
@@ -628,7 +628,7 @@ Partial Public Class mFrmSYOHN_Get
                         txt商品番号.NnsMaxByte = gudt項目Data(i).mintNnsMaxByte
                         txt商品番号.MaxLength = gudt項目Data(i).mintNnsMaxByte
 
-                        txt商品番号.Tag = C_商品名F
+                        txt商品番号.Tag = C_商品番号F
 
                         If intStartLine > txt商品番号.Top Then intStartLine = txt商品番号.Top
                         If intEndLine < txt商品番号.Top + txt商品番号.Height = True Then

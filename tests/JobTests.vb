@@ -116,6 +116,8 @@ Public Class JobTests
         Using ui As Ui = Ui.Main()
             ui.Focus("txtメーカーF")
             Assert.StartsWith("メーカーを設定してください。", ui.Text("lblMemo1"))
+            ui.Focus("txt商品名")
+            Assert.StartsWith("商品名を設定してください。", ui.Text("lblMemo1"))
         End Using
     End Sub
 
