@@ -18,12 +18,17 @@ Friend Module Db
         Return File.ReadAllText(strOriginal)
     End Function
 
+    ''' <summary>A common session opened from the INI files, as the README's calling example opens it.</summary>
+    Public Function Opened() As clsCommDB.mclsCommDB
+        Dim objCommDB As New clsCommDB.mclsCommDB With {.mstrPATH = Application.StartupPath}
+        objCommDB.pfc共通開始(Nothing)
+        objCommDB.pfcDBOpen()
+        Return objCommDB
+    End Function
+
     Public Sub Exec(ByVal strSQL As String, ByVal ParamArray values() As Object)
         If cnn Is Nothing Then
-            Dim objCommDB As New clsCommDB.mclsCommDB With {.mstrPATH = Application.StartupPath}
-            objCommDB.pfc共通開始(Nothing)
-            objCommDB.pfcDBOpen()
-            cnn = objCommDB.mcnnMate
+            cnn = Opened().mcnnMate
             subMasters()
         End If
         Using cmd As New MySqlConnector.MySqlCommand(strSQL, CType(cnn, MySqlConnector.MySqlConnection))
@@ -93,9 +98,7 @@ Public MustInherit Class ScreenTest
 
     ''' <summary>A calling program's own open session, as the README's example opens it.</summary>
     Protected Function Borrowed() As clsCommDB.mclsCommDB
-        objLent = New clsCommDB.mclsCommDB With {.mstrPATH = Application.StartupPath}
-        objLent.pfc共通開始(Nothing)
-        objLent.pfcDBOpen()
+        objLent = Db.Opened()
         Return objLent
     End Function
 

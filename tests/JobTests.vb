@@ -91,7 +91,7 @@ Public Class JobTests
         Using ui As Ui = Ui.Main()
             ui.Focus("txt店舗F")
             ui.Key(Keys.Home)
-            Assert.Equal({"1|さくら店", "2|あおば店", "3|かえで店"}, ui.Rows(ui.Dialog().Controls.OfType(Of DataGridView)().Single()))
+            Assert.Equal({"1|さくら店", "2|あおば店", "3|かえで店"}, ui.Listed())
             ui.Key(Keys.Down, Keys.Enter)
             Assert.Equal("2", ui.Text("txt店舗F"))
             Assert.Equal("あおば店", ui.Text("lbl店舗F"))
@@ -103,9 +103,9 @@ Public Class JobTests
         Using ui As Ui = Ui.Main()
             ui.Focus("txt部門F")
             ui.Key(Keys.Back, Keys.End)
-            Assert.Equal({"1|食品", "2|衣料"}, ui.Rows(ui.Dialog().Controls.OfType(Of DataGridView)().Single()))
+            Assert.Equal({"1|食品", "2|衣料"}, ui.Listed())
             ui.Key(Keys.Down, Keys.Enter)
-            Assert.Equal({"20|紳士服"}, ui.Rows(ui.Dialog().Controls.OfType(Of DataGridView)().Single()))
+            Assert.Equal({"20|紳士服"}, ui.Listed())
             ui.Key(Keys.Enter)
             Assert.Equal("20", ui.Text("txt部門F"))
         End Using
@@ -149,7 +149,7 @@ Public Class JobTests
     Public Sub Settings_ASortSwitchPutsItsListInNameOrder()
         Db.Setting(101, 1)
         Using ui As Ui = Ui.Main()
-            Assert.Equal({"あおば店", "かえで店", "さくら店"}, ui.Read(Function() ui.Find(Of ComboBox)("cbo店舗F").Items.Cast(Of DataRowView)().Select(Function(r) CStr(r("NM"))).ToArray()))
+            Assert.Equal({"あおば店", "かえで店", "さくら店"}, ui.Names("cbo店舗F"))
         End Using
     End Sub
 End Class

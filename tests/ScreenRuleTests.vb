@@ -165,17 +165,13 @@ End Class
 Public Class SettingsTests
     Inherits ScreenTest
 
-    Private Shared Function Names(ByVal ui As Ui, ByVal strCombo As String) As String()
-        Return ui.Read(Function() ui.Find(Of ComboBox)(strCombo).Items.Cast(Of DataRowView)().Select(Function(r) CStr(r("NM"))).ToArray())
-    End Function
-
     <Fact>
     Public Sub TheSupplierAndColourSwitches_SortTheirOwnListsOnly()
         Db.Setting(105, 1)
         Db.Setting(110, 1)
         Using ui As Ui = Ui.Main()
-            Assert.Equal({"おおさか商事", "とうきょう問屋"}, Names(ui, "cbo仕入F"))
-            Assert.Equal({"特選", "一般"}, Names(ui, "cboクラスF"))
+            Assert.Equal({"おおさか商事", "とうきょう問屋"}, ui.Names("cbo仕入F"))
+            Assert.Equal({"特選", "一般"}, ui.Names("cboクラスF"))
         End Using
     End Sub
 
@@ -204,10 +200,6 @@ End Class
 Public Class MasterDialogTests
     Inherits ScreenTest
 
-    Private Shared Function Listed(ByVal ui As Ui) As String()
-        Return ui.Rows(ui.Dialog().Controls.OfType(Of DataGridView)().Single())
-    End Function
-
     <Fact>
     Public Sub Home_ListsTheMasterOfEachBox_EscChangesNothing()
         Definition("Xmlクラス", Rows.クラス, "xmlカラー番号", Rows.カラー番号, "xmlサイズ番号", Rows.サイズ番号)
@@ -219,7 +211,7 @@ Public Class MasterDialogTests
                                                             Tuple.Create("txtカラーF", {"1|赤", "2|青"}), Tuple.Create("txtサイズF", {"1|S", "2|M"})}
                 ui.Focus(pair.Item1)
                 ui.Key(Keys.Home)
-                Assert.Equal(pair.Item2, Listed(ui))
+                Assert.Equal(pair.Item2, ui.Listed())
                 ui.Key(Keys.Escape)
                 Assert.Equal("0", ui.Text(pair.Item1))
             Next
@@ -232,12 +224,12 @@ Public Class MasterDialogTests
         Using ui As Ui = Ui.Main()
             ui.Focus("txt品番F")
             ui.Key(Keys.Home)
-            Assert.Equal({"A-1|キャンディ", "A-1|シャツA", "B-9|シャツ"}, Listed(ui).OrderBy(Function(s) s).ToArray())
+            Assert.Equal({"A-1|キャンディ", "A-1|シャツA", "B-9|シャツ"}, ui.Listed().OrderBy(Function(s) s).ToArray())
             ui.Key(Keys.Escape)
             ui.Enter("txtメーカーF", "200")
             ui.Focus("txt品番F")
             ui.Key(Keys.Home)
-            Assert.Equal({"A-1|シャツA", "B-9|シャツ"}, Listed(ui))
+            Assert.Equal({"A-1|シャツA", "B-9|シャツ"}, ui.Listed())
             ui.Key(Keys.Enter)
             Assert.Equal("A-1", ui.Text("txt品番F"))
             Assert.Equal("シャツA", ui.Text("lbl品番F"))
@@ -250,7 +242,7 @@ Public Class MasterDialogTests
         Using ui As Ui = Ui.Main()
             ui.Focus("txt店舗F")
             ui.Key(Keys.Home)
-            Assert.Equal({"2|あおば店", "3|かえで店", "1|さくら店"}, Listed(ui))
+            Assert.Equal({"2|あおば店", "3|かえで店", "1|さくら店"}, ui.Listed())
         End Using
     End Sub
 End Class

@@ -156,7 +156,7 @@ Friend NotInheritable Class Ui
     ''' <summary>Opens a drop-down list with the mouse and clicks the entry strName (X pointer events, as a user's).</summary>
     Public Sub Choose(ByVal strCombo As String, ByVal strName As String)
         Dim cbo As ComboBox = Find(Of ComboBox)(strCombo)
-        Dim intIndex As Integer = Read(Function() cbo.Items.Cast(Of DataRowView)().ToList().FindIndex(Function(r) CStr(r("NM")) = strName))
+        Dim intIndex As Integer = Array.IndexOf(Names(strCombo), strName)
         subMouse(Read(Function() cbo.PointToScreen(New Drawing.Point(cbo.Width - 5, cbo.Height \ 2))))
         subMouse(Read(Function() cbo.PointToScreen(New Drawing.Point(cbo.Width - 10, cbo.Height + cbo.ItemHeight * intIndex + cbo.ItemHeight \ 2 + 2))))
     End Sub
@@ -219,6 +219,16 @@ Friend NotInheritable Class Ui
         Key(Keys.Back)
         Type(strText)
     End Sub
+
+    ''' <summary>The names in a drop-down list, in its order.</summary>
+    Public Function Names(ByVal strCombo As String) As String()
+        Return Read(Function() Find(Of ComboBox)(strCombo).Items.Cast(Of DataRowView)().Select(Function(r) CStr(r("NM"))).ToArray())
+    End Function
+
+    ''' <summary>The rows that the open master dialog lists.</summary>
+    Public Function Listed() As String()
+        Return Rows(Dialog().Controls.OfType(Of DataGridView)().Single())
+    End Function
 
     ''' <summary>Closes what is still open, the topmost window first, as a user does.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
