@@ -536,6 +536,8 @@ Partial Public Class mFrmSYOHN_Get
 
         ' The bound data stays, so F12 remains enabled after a cancel if rows were found.
         dgvDisplay.Visible = False
+        ' Windows hands the focus on from a control that is hidden; Mono leaves it (and the keys) on the grid.
+        Me.SelectNextControl(dgvDisplay, True, True, True, True)
         subChangeState(0)
 
     End Sub

@@ -29,6 +29,7 @@ Namespace frmMASTER_GET
         Public intDispSort_03, intDispSort_04, intDispSort_05, intDispSort_06, intDispSort_07, intDispSort_08, intDispSort_09 As Integer
         Public intDispSort_10, intDispSort_14, intDispSort_22, intDispSort_23, intDispSort_1303, intDispSort_1306, intDispSort_1308 As Integer
 
+        Private ctlCaller As Control
         Private ReadOnly lblCond As New Label With {.Dock = DockStyle.Top, .Height = 40}
         Private ReadOnly dgvList As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False,
             .RowHeadersVisible = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .MultiSelect = False,
@@ -55,11 +56,15 @@ Namespace frmMASTER_GET
             End Get
         End Property
 
-        ''' <summary>Each time the dialog shows, the list is read again from the In members and nothing is chosen yet.</summary>
+        ''' <summary>Each time the dialog shows, the list is read again from the In members and nothing is chosen yet.
+        ''' As Windows does when a modal dialog closes, the control that had the focus gets it back.</summary>
         Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
             If Visible Then
+                ctlCaller = If(ActiveForm Is Nothing, Nothing, ActiveForm.ActiveControl)
                 mblnOutFlag = False
                 subList_Load()
+            ElseIf ctlCaller IsNot Nothing Then
+                ctlCaller.Focus()
             End If
             MyBase.OnVisibleChanged(e)
         End Sub

@@ -226,13 +226,16 @@ Public Class MasterDialogTests
             ui.Key(Keys.Home)
             Assert.Equal({"A-1|キャンディ", "A-1|シャツA", "B-9|シャツ"}, ui.Listed().OrderBy(Function(s) s).ToArray())
             ui.Key(Keys.Escape)
-            ui.Enter("txtメーカーF", "200")
+            ui.Enter("txtメーカーF", "100")
             ui.Focus("txt品番F")
             ui.Key(Keys.Home)
-            Assert.Equal({"A-1|シャツA", "B-9|シャツ"}, ui.Listed())
+            Assert.Equal({"A-1|キャンディ"}, ui.Listed())
             ui.Key(Keys.Enter)
             Assert.Equal("A-1", ui.Text("txt品番F"))
-            Assert.Equal("シャツA", ui.Text("lbl品番F"))
+            Assert.Equal("キャンディ", ui.Text("lbl品番F"))
+            Assert.Equal("A-1", ui.Text("txt品番T"))
+            ui.Key(Keys.F11)
+            Assert.Equal({"4500000000002", "4901234567890"}, ui.Jans())
         End Using
     End Sub
 
