@@ -48,6 +48,7 @@ Partial Public Class mFrmSYOHN_Get
             .DisplayMember = "NM"
         End With
         With cbo仕入T
+            .BindingContext = New BindingContext
             .DataSource = gdtbSiire
             .DisplayMember = "NM"
         End With

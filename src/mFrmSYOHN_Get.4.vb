@@ -418,6 +418,7 @@ Partial Public Class mFrmSYOHN_Get
         End With
 
         With cboカラーT
+            .BindingContext = New BindingContext
             .DataSource = gdtbColor
             .DisplayMember = "NM"
         End With
@@ -514,6 +515,7 @@ Partial Public Class mFrmSYOHN_Get
         End With
 
         With cboクラスT
+            .BindingContext = New BindingContext
             .DataSource = gdtbClass
             .DisplayMember = "NM"
         End With

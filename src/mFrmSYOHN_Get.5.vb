@@ -152,8 +152,8 @@ Partial Public Class mFrmSYOHN_Get
 
 #Region "サイズFT"
     ''' <summary>
-    ''' F and T bind to the same table, so they share one binding position on the form. Picking an
-    ''' item in one moves the other to it.
+    ''' F and T bind to the same table, each in a binding context of its own, so picking an item in
+    ''' one leaves the other where it was.
     ''' </summary>
     Private Sub subCboサイズFT_Set()
 
@@ -163,6 +163,7 @@ Partial Public Class mFrmSYOHN_Get
         End With
 
         With cboサイズT
+            .BindingContext = New BindingContext
             .DataSource = ModSYOHN_Get_Main.gdtbSize
             .DisplayMember = "NM"
         End With
@@ -277,6 +278,7 @@ Partial Public Class mFrmSYOHN_Get
         End With
 
         With cboメーカーT
+            .BindingContext = New BindingContext
             .DataSource = ModSYOHN_Get_Main.gdtbMaker
             .DisplayMember = "NM"
         End With
@@ -374,7 +376,7 @@ Partial Public Class mFrmSYOHN_Get
 
 #Region "FT:  店舗Fサーチ用(ドロップダウン)処理・・・cbo店舗F_DropDown,cbo店舗F_DropDownClose,cbo店舗F_SelectionChangeCommited"
     ''' <summary>
-    ''' Both store combos share gdtbTenpo and its binding position.
+    ''' Both store combos share gdtbTenpo, each with a binding position of its own.
     ''' </summary>
     Private Sub subCbo店舗_Set()
 
@@ -385,6 +387,7 @@ Partial Public Class mFrmSYOHN_Get
         End With
 
         With cbo店舗T
+            .BindingContext = New BindingContext
             .DataSource = ModSYOHN_Get_Main.gdtbTenpo
             .DisplayMember = "NM"
         End With

@@ -202,12 +202,13 @@ Partial Public Class mFrmSYOHN_Get
     'コンボボックスを使用するようになった # 2004/05/07 #
     Private Sub subCbo部門FT_Set()
         With cbo部門F
-            ' Both combos use the same table in the form's binding context, so they share one
-            ' current position.
+            ' Both combos use the same table; the To combo has a binding context of its own, so
+            ' each keeps its own current position.
             .DataSource = gdtbBumon
             .DisplayMember = "NM"
         End With
         With cbo部門T
+            .BindingContext = New BindingContext
             .DataSource = gdtbBumon
             .DisplayMember = "NM"
         End With

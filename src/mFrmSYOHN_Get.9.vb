@@ -350,9 +350,13 @@ Partial Public Class mFrmSYOHN_Get
         cntTextBox(C_レポートコード) = txt品番T
 
         Dim i As Integer
-        ' Every slot from 1 up must be filled above, or AddHandler on an empty slot throws.
+        ' Every slot from 1 up must be filled above, or AddHandler on an empty slot throws. A box
+        ' in two slots drops the handlers its first slot gave it, so each runs once a box.
         For i = 1 To C_レポートコード
             'イベント割り当て
+            RemoveHandler cntTextBox(i).Leave, AddressOf subTextBox_Leave
+            RemoveHandler cntTextBox(i).GotFocus, AddressOf subTextBox_GotFocus
+            RemoveHandler cntTextBox(i).KeyDown, AddressOf subTextBox_KeyDown
             AddHandler cntTextBox(i).Leave, AddressOf subTextBox_Leave
             AddHandler cntTextBox(i).GotFocus, AddressOf subTextBox_GotFocus
             AddHandler cntTextBox(i).KeyDown, AddressOf subTextBox_KeyDown
@@ -571,9 +575,12 @@ Partial Public Class mFrmSYOHN_Get
 
             lngCnt = CInt(mDBTable.Rows.Count)
 
-            ' With no rows, F12 is turned off and the grid stays hidden.
+            ' With no rows, the grid is emptied and F12 turned off on the panel, so no row of an
+            ' earlier search can be chosen; the grid stays hidden.
             If mDBTable.Rows.Count = 0 Then
+                dgvDisplay.DataSource = mDBTable
                 Fkey(12) = False
+                Call subFkey_Function()
                 MsgBox("対象データは見つかりませんでした")
                 Return False
             ElseIf mDBTable.Rows.Count >= 1000 Then

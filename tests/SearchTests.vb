@@ -16,6 +16,8 @@ Public Class SearchConditionTests
             ui.Enter("txt部門T", "10")
             ui.Key(Keys.F11)
             Assert.Equal("対象データは見つかりませんでした", ui.Answer())
+            ui.Key(Keys.F12, Keys.F3, Keys.F12)
+            Assert.False(ui.Ended(1))
         End Using
     End Sub
 
