@@ -115,7 +115,7 @@ Partial Public Class mFrmSYOHN_Get
         Me.lblTITLE.ForeColor = System.Drawing.Color.Yellow
         Me.lblTITLE.Location = New System.Drawing.Point(4, 4)
         Me.lblTITLE.Name = "lblTITLE"
-        Me.lblTITLE.Size = New System.Drawing.Size(788, C_レポートコード)
+        Me.lblTITLE.Size = New System.Drawing.Size(788, 28)
         Me.lblTITLE.TabIndex = 78
         Me.lblTITLE.Text = "商品マスター一括選択"
         Me.lblTITLE.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -132,7 +132,7 @@ Partial Public Class mFrmSYOHN_Get
         DataGridViewCellStyle1.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.dgvDisplay.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
-        Me.dgvDisplay.ColumnHeadersHeight = C_売価込み
+        Me.dgvDisplay.ColumnHeadersHeight = 24
         Me.dgvDisplay.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
         Me.dgvDisplay.Location = New System.Drawing.Point(4, 392)
         Me.dgvDisplay.Name = "dgvDisplay"
@@ -329,7 +329,7 @@ Partial Public Class mFrmSYOHN_Get
         Me.lblメーカーF.Location = New System.Drawing.Point(244, 53)
         Me.lblメーカーF.Name = "lblメーカーF"
         Me.lblメーカーF.Size = New System.Drawing.Size(172, 20)
-        Me.lblメーカーF.TabIndex = C_登録日
+        Me.lblメーカーF.TabIndex = 17
         Me.lblメーカーF.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblメーカーF.Visible = False
         '
@@ -370,7 +370,7 @@ Partial Public Class mFrmSYOHN_Get
         Me.lblメーカーT.Location = New System.Drawing.Point(552, 53)
         Me.lblメーカーT.Name = "lblメーカーT"
         Me.lblメーカーT.Size = New System.Drawing.Size(172, 20)
-        Me.lblメーカーT.TabIndex = C_仕入税
+        Me.lblメーカーT.TabIndex = 19
         Me.lblメーカーT.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblメーカーT.Visible = False
         '
@@ -464,7 +464,7 @@ Partial Public Class mFrmSYOHN_Get
         Me.lbl登録日付.Location = New System.Drawing.Point(12, 104)
         Me.lbl登録日付.Name = "lbl登録日付"
         Me.lbl登録日付.Size = New System.Drawing.Size(120, 20)
-        Me.lbl登録日付.TabIndex = C_売価抜き
+        Me.lbl登録日付.TabIndex = 25
         Me.lbl登録日付.Text = "登録日付 :"
         Me.lbl登録日付.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.lbl登録日付.Visible = False
@@ -477,7 +477,7 @@ Partial Public Class mFrmSYOHN_Get
         Me.lbl登録日付から.Location = New System.Drawing.Point(224, 104)
         Me.lbl登録日付から.Name = "lbl登録日付から"
         Me.lbl登録日付から.Size = New System.Drawing.Size(20, 20)
-        Me.lbl登録日付から.TabIndex = C_カラー
+        Me.lbl登録日付から.TabIndex = 26
         Me.lbl登録日付から.Text = "～"
         Me.lbl登録日付から.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.lbl登録日付から.Visible = False
@@ -531,7 +531,7 @@ Partial Public Class mFrmSYOHN_Get
         Me.txt登録日付T.NnsSelAll = True
         Me.txt登録日付T.Nnsﾏｲﾅｽ = False
         Me.txt登録日付T.Size = New System.Drawing.Size(92, 20)
-        Me.txt登録日付T.TabIndex = C_登録日付T
+        Me.txt登録日付T.TabIndex = 51
         Me.txt登録日付T.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txt登録日付T.Visible = False
         '
@@ -556,7 +556,7 @@ Partial Public Class mFrmSYOHN_Get
         Me.lbl棚番号から.Location = New System.Drawing.Point(224, 125)
         Me.lbl棚番号から.Name = "lbl棚番号から"
         Me.lbl棚番号から.Size = New System.Drawing.Size(20, 20)
-        Me.lbl棚番号から.TabIndex = C_メーカーF
+        Me.lbl棚番号から.TabIndex = 30
         Me.lbl棚番号から.Text = "～"
         Me.lbl棚番号から.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.lbl棚番号から.Visible = False
@@ -612,7 +612,7 @@ Partial Public Class mFrmSYOHN_Get
         Me.txt棚番号T.NnsSelAll = True
         Me.txt棚番号T.Nnsﾏｲﾅｽ = False
         Me.txt棚番号T.Size = New System.Drawing.Size(92, 20)
-        Me.txt棚番号T.TabIndex = C_棚番号T
+        Me.txt棚番号T.TabIndex = 61
         Me.txt棚番号T.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.txt棚番号T.Visible = False
         '
@@ -792,7 +792,7 @@ Partial Public Class mFrmSYOHN_Get
         Me.txt商品名.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt商品名.ImeMode = System.Windows.Forms.ImeMode.Hiragana
         Me.txt商品名.Location = New System.Drawing.Point(132, 148)
-        Me.txt商品名.MaxLength = C_クラスF
+        Me.txt商品名.MaxLength = 40
         Me.txt商品名.Name = "txt商品名"
         Me.txt商品名.NnsCharMode = NnsTextBox.NnsTextBox.CHAR_MODE.すべて可
         Me.txt商品名.NnsDecimal = 0
@@ -800,7 +800,7 @@ Partial Public Class mFrmSYOHN_Get
         Me.txt商品名.NnsErrValue = False
         Me.txt商品名.NnsExitCheck = True
         Me.txt商品名.NnsFormat = ""
-        Me.txt商品名.NnsMaxByte = C_クラスF
+        Me.txt商品名.NnsMaxByte = 40
         Me.txt商品名.NnsMaxValue = New Decimal(New Integer() {99999999, 0, 0, 0})
         Me.txt商品名.NnsMinValue = New Decimal(New Integer() {0, 0, 0, 0})
         Me.txt商品名.NnsMode = NnsTextBox.NnsTextBox.USE_MODE.すべて
@@ -820,7 +820,7 @@ Partial Public Class mFrmSYOHN_Get
         Me.gbx検索方法.Controls.Add(Me.rbn前方一致)
         Me.gbx検索方法.Enabled = False
         Me.gbx検索方法.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.gbx検索方法.Location = New System.Drawing.Point(367, C_サイズ名称F)
+        Me.gbx検索方法.Location = New System.Drawing.Point(367, 130)
         Me.gbx検索方法.Name = "gbx検索方法"
         Me.gbx検索方法.Size = New System.Drawing.Size(357, 44)
         Me.gbx検索方法.TabIndex = 466
@@ -832,9 +832,9 @@ Partial Public Class mFrmSYOHN_Get
         '
         Me.rbn部分一致.AutoSize = True
         Me.rbn部分一致.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.rbn部分一致.Location = New System.Drawing.Point(197, C_仕入税)
+        Me.rbn部分一致.Location = New System.Drawing.Point(197, 19)
         Me.rbn部分一致.Name = "rbn部分一致"
-        Me.rbn部分一致.Size = New System.Drawing.Size(C_商品番号T, C_登録日)
+        Me.rbn部分一致.Size = New System.Drawing.Size(81, 17)
         Me.rbn部分一致.TabIndex = 202
         Me.rbn部分一致.Text = "部分一致"
         Me.rbn部分一致.UseVisualStyleBackColor = True
@@ -844,9 +844,9 @@ Partial Public Class mFrmSYOHN_Get
         Me.rbn前方一致.AutoSize = True
         Me.rbn前方一致.Checked = True
         Me.rbn前方一致.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.rbn前方一致.Location = New System.Drawing.Point(33, C_仕入税)
+        Me.rbn前方一致.Location = New System.Drawing.Point(33, 19)
         Me.rbn前方一致.Name = "rbn前方一致"
-        Me.rbn前方一致.Size = New System.Drawing.Size(C_商品番号T, C_登録日)
+        Me.rbn前方一致.Size = New System.Drawing.Size(81, 17)
         Me.rbn前方一致.TabIndex = 201
         Me.rbn前方一致.TabStop = True
         Me.rbn前方一致.Text = "前方一致"
@@ -1112,7 +1112,7 @@ Partial Public Class mFrmSYOHN_Get
         Me.txt商品番号.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.txt商品番号.ImeMode = System.Windows.Forms.ImeMode.Off
         Me.txt商品番号.Location = New System.Drawing.Point(464, 104)
-        Me.txt商品番号.MaxLength = C_クラスF
+        Me.txt商品番号.MaxLength = 40
         Me.txt商品番号.Name = "txt商品番号"
         Me.txt商品番号.NnsCharMode = NnsTextBox.NnsTextBox.CHAR_MODE.すべて可
         Me.txt商品番号.NnsDecimal = 0
@@ -1733,7 +1733,7 @@ Partial Public Class mFrmSYOHN_Get
         Me.lblMemo1.ForeColor = System.Drawing.Color.Blue
         Me.lblMemo1.Location = New System.Drawing.Point(4, 577)
         Me.lblMemo1.Name = "lblMemo1"
-        Me.lblMemo1.Size = New System.Drawing.Size(788, C_売価込み)
+        Me.lblMemo1.Size = New System.Drawing.Size(788, 24)
         Me.lblMemo1.TabIndex = 96
         Me.lblMemo1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '

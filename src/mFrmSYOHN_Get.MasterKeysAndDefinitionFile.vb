@@ -284,7 +284,7 @@ Partial Public Class mFrmSYOHN_Get
 				' screen. The reader is closed here too because the failure can come before the
 				' Close inside the Try.
 				With gobjCommDB
-					If .FncGET_MSG(C_仕入先F, C_仕入先F) Then
+					If .FncGET_MSG(90, 90) Then
 						Call MsgBox(.mstrMsg_1)
 					End If
 				End With

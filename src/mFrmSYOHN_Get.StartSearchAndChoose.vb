@@ -13,12 +13,12 @@ Partial Public Class mFrmSYOHN_Get
         mconCONTROL = New System.Windows.Forms.Control()
         cntTextBox = New System.Windows.Forms.TextBox(28) {}
         mDBTable = New System.Data.DataTable()
-        Fkey = New Boolean(C_売価抜き - 1) {}
+        Fkey = New Boolean(24) {}
         mstr画面定義_File = "\INI\SYOHN_GET.xml"
         Shift_JIS = System.Text.Encoding.GetEncoding("Shift_JIS")
         mXml画面定義 = Nothing
         serializer = New XmlSerializer(GetType(XmlData))
-        mintMax_項目 = C_メーカーF
+        mintMax_項目 = 30
 
         InitializeComponent()
         ' The lists are only picked from. As DropDownList they have no edit box, whose 20-pixel
@@ -282,7 +282,7 @@ Partial Public Class mFrmSYOHN_Get
 
         With dgvDisplay
             .AllowUserToResizeRows = False
-            .RowHeadersWidth = C_メーカーF
+            .RowHeadersWidth = 30
             .RowHeadersVisible = False
             .SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
             .AlternatingRowsDefaultCellStyle.BackColor = Color.LightCyan
@@ -336,23 +336,23 @@ Partial Public Class mFrmSYOHN_Get
         cntTextBox(14) = txt商品名
         cntTextBox(15) = txt商品番号
         cntTextBox(16) = txt商品番号
-        cntTextBox(C_登録日) = txt仕入F
-        cntTextBox(C_棚番コード) = txt仕入T
-        cntTextBox(C_仕入税) = txtカラーF
+        cntTextBox(17) = txt仕入F
+        cntTextBox(18) = txt仕入T
+        cntTextBox(19) = txtカラーF
         cntTextBox(20) = txtカラーT
         cntTextBox(21) = txtサイズF
-        cntTextBox(C_原価込み) = txtサイズT
-        cntTextBox(C_原価抜き) = txtカラー名F
-        cntTextBox(C_売価込み) = txtカラー名T
-        cntTextBox(C_売価抜き) = txtサイズ名F
-        cntTextBox(C_カラー) = txtサイズ名T
-        cntTextBox(C_サイズ) = txt品番F
-        cntTextBox(C_レポートコード) = txt品番T
+        cntTextBox(22) = txtサイズT
+        cntTextBox(23) = txtカラー名F
+        cntTextBox(24) = txtカラー名T
+        cntTextBox(25) = txtサイズ名F
+        cntTextBox(26) = txtサイズ名T
+        cntTextBox(27) = txt品番F
+        cntTextBox(28) = txt品番T
 
         Dim i As Integer
         ' Every slot from 1 up must be filled above, or AddHandler on an empty slot throws. A box
         ' in two slots drops the handlers its first slot gave it, so each runs once a box.
-        For i = 1 To C_レポートコード
+        For i = 1 To 28
             'イベント割り当て
             RemoveHandler cntTextBox(i).Leave, AddressOf subTextBox_Leave
             RemoveHandler cntTextBox(i).GotFocus, AddressOf subTextBox_GotFocus
@@ -398,7 +398,7 @@ Partial Public Class mFrmSYOHN_Get
 
         ' Fkey holds the on/off state, so subChangeState can edit it and subFkey_Function can push
         ' it back.
-        For i = 1 To C_売価込み
+        For i = 1 To 24
             Fkey(i) = CntFP.mcntFPintF_FUNC(i)
         Next i
 
@@ -422,7 +422,7 @@ Partial Public Class mFrmSYOHN_Get
     Private Sub subFkey_Function()
         Dim i As Integer
 
-        For i = 1 To C_売価込み
+        For i = 1 To 24
             CntFP.mcntFPintF_FUNC(i) = Fkey(i)
         Next i
 
@@ -432,9 +432,8 @@ Partial Public Class mFrmSYOHN_Get
     Private Sub mfrm_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
 
         If e.KeyCode >= System.Windows.Forms.Keys.F1 And e.KeyCode <= System.Windows.Forms.Keys.F24 Then
-            ' CntFP_cntFkey_Down expects function numbers 1, 3, 11 and 12, and Keys.F1 is 112, so
-            ' the subtraction must turn F1 into 1.
-            CntFP.cntFkey_Down_Chk(e.KeyCode - C_サイズ番号T)
+            ' CntFP_cntFkey_Down expects function numbers 1, 3, 11 and 12, so F1 is turned into 1.
+            CntFP.cntFkey_Down_Chk(e.KeyCode - Keys.F1 + 1)
         End If
 
     End Sub
