@@ -45,7 +45,7 @@ Partial Public Class mFrmSYOHN_Get
 						' Opened from an item-number box, the lookup is narrowed to the maker
 						' typed in the matching From or To maker box. From 0 or To 999999999 means
 						' no maker limit, so the full range 0 to 999999999 is passed instead.
-						Case 140
+						Case C_品番F
 							If CInt(txtメーカーF.Text) = 0 Then
 								.mlngInCond1_From = 0
 								.mlngInCond1_To = 999999999
@@ -53,7 +53,7 @@ Partial Public Class mFrmSYOHN_Get
 								.mlngInCond1_From = CInt(txtメーカーF.Text)
 								.mlngInCond1_To = CInt(txtメーカーF.Text)
 							End If
-						Case 141
+						Case C_品番T
 							If CInt(txtメーカーT.Text) = 999999999 Then
 								.mlngInCond1_From = 0
 								.mlngInCond1_To = 999999999
@@ -71,75 +71,75 @@ Partial Public Class mFrmSYOHN_Get
 			If .mblnOutFlag Then
 				Select Case intTag
 					
-					Case 10
+					Case C_店舗F
 						' "####0" keeps at least one digit, so 0 shows as "0" and 42 as "42".
 						txt店舗F.Text = Format(.mlngOutCD, "####0")
 						lbl店舗F.Text = gFrmMs_Get.mstrOutNM
 						' Moves focus past the filled box so entry continues with the next field.
 						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
-					Case 11
+					Case C_店舗T
 						txt店舗T.Text = Format(.mlngOutCD, "####0")
 						lbl店舗T.Text = gFrmMs_Get.mstrOutNM
 						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
 						
-					Case 20
+					Case C_部門F
 						txt部門F.Text = Format(.mlngOutCD, "####0")
 						lbl部門F.Text = gFrmMs_Get.mstrOutNM
 						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
-					Case 21
+					Case C_部門T
 						txt部門T.Text = Format(.mlngOutCD, "####0")
 						lbl部門T.Text = gFrmMs_Get.mstrOutNM
 						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
 						
-					Case 30
+					Case C_メーカーF
 						txtメーカーF.Text = Format(.mlngOutCD, "####0")
 						lblメーカーF.Text = gFrmMs_Get.mstrOutNM
 						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
-					Case 31
+					Case C_メーカーT
 						txtメーカーT.Text = Format(.mlngOutCD, "####0")
 						lblメーカーT.Text = gFrmMs_Get.mstrOutNM
 						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
-					Case 40
+					Case C_クラスF
 						txtクラスF.Text = Format(.mlngOutCD, "####0")
 						lblクラスF.Text = gFrmMs_Get.mstrOutNM
 						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
-					Case 41
+					Case C_クラスT
 						txtクラスT.Text = Format(.mlngOutCD, "####0")
 						lblクラスT.Text = gFrmMs_Get.mstrOutNM
 						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
-					Case 90
+					Case C_仕入先F
 						txt仕入F.Text = Format(.mlngOutCD, "####0")
 						lbl仕入F.Text = gFrmMs_Get.mstrOutNM
 						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
-					Case 91
+					Case C_仕入先T
 						txt仕入T.Text = Format(.mlngOutCD, "####0")
 						lbl仕入T.Text = gFrmMs_Get.mstrOutNM
 						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
 						
-					Case 100
+					Case C_カラー番号F
 						txtカラーF.Text = Format(.mlngOutCD, "####0")
 						lblカラーF.Text = gFrmMs_Get.mstrOutNM
 						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
-					Case 101
+					Case C_カラー番号T
 						txtカラーT.Text = Format(.mlngOutCD, "####0")
 						lblカラーT.Text = gFrmMs_Get.mstrOutNM
 						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
-					Case 110
+					Case C_サイズ番号F
 						txtサイズF.Text = Format(.mlngOutCD, "####0")
 						lblサイズF.Text = gFrmMs_Get.mstrOutNM
 						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
-					Case 111
+					Case C_サイズ番号T
 						txtサイズT.Text = Format(.mlngOutCD, "####0")
 						lblサイズT.Text = gFrmMs_Get.mstrOutNM
 						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
 						
-					Case 140
+					Case C_品番F
 						' Item numbers are string codes, so they are copied as text rather than
 						' formatted as numbers.
 						txt品番F.Text = .mstrOutCD.Trim()
 						lbl品番F.Text = gFrmMs_Get.mstrOutNM
 						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
-					Case 141
+					Case C_品番T
 						txt品番T.Text = .mstrOutCD
 						lbl品番T.Text = gFrmMs_Get.mstrOutNM
 						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
@@ -163,14 +163,14 @@ Partial Public Class mFrmSYOHN_Get
 		Select Case Select_Renamed
 			Case 5
 				Select Case intTag
-					Case 20
+					Case C_部門F
 						' An empty box is stored as "0" so CInt can parse it and the department
 						' list is shown.
 						If txt部門F.Text = vbNullString Then
 							txt部門F.Text = "0"
 						End If
 						mintCDKey = CInt(txt部門F.Text)
-					Case 21
+					Case C_部門T
 						If txt部門T.Text = vbNullString Then
 							txt部門T.Text = "0"
 						End If
@@ -205,11 +205,11 @@ Partial Public Class mFrmSYOHN_Get
 						If .mblnOutFlag Then
 							Select Case intTag
 								
-								Case 20
+								Case C_部門F
 									txt部門F.Text = Format(.mlngOutCD, "###0")
 									
 									Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
-								Case 21
+								Case C_部門T
 									txt部門T.Text = Format(.mlngOutCD, "###0")
 									Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
 							End Select
@@ -234,18 +234,18 @@ Partial Public Class mFrmSYOHN_Get
 						If .mblnOutFlag Then
 							
 							Select Case intTag
-								Case 20
+								Case C_部門F
 									
 									txt部門F.Text = Format(.mlngOutCD, "###0")
 									' The department lookup re-enters this routine with the chosen
 									' code, which then opens the classification list for that
 									' department. If code 0 is chosen, the department list opens
 									' again; this stops once the dialog returns with no selection.
-									Call SubEnd_Key_Down(020)
-								Case 21
+									Call SubEnd_Key_Down(C_部門F)
+								Case C_部門T
 									
 									txt部門T.Text = Format(.mlngOutCD, "###0")
-									Call SubEnd_Key_Down(021)
+									Call SubEnd_Key_Down(C_部門T)
 							End Select
 						End If
 					End If

@@ -63,11 +63,10 @@ Partial Public Class mFrmSYOHN_Get
                     ' the controls of this slot exactly as the designer set them.
                     If gudt項目Data(i).mintFlag = 1 Then
                         ' mintPosX and mintPosY place the caption label. Every other control of
-                        ' the row is offset from the same X, by 120 for the From box and by the
-                        ' C_Left_ constants for the rest, and shares the same Y, so the whole row
-                        ' moves together.
+                        ' the row is offset from the same X by the C_Left_ constants and shares
+                        ' the same Y, so the whole row moves together.
                         lbl店舗.Left = gudt項目Data(i).mintPosX
-                        txt店舗F.Left = gudt項目Data(i).mintPosX + 120
+                        txt店舗F.Left = gudt項目Data(i).mintPosX + C_Left_FrTx
                         cbo店舗F.Left = gudt項目Data(i).mintPosX + C_Left_FrCm
                         lbl店舗F.Left = gudt項目Data(i).mintPosX + C_Left_FrNm
                         lbl店舗から.Left = gudt項目Data(i).mintPosX + C_Left_Kara
@@ -152,8 +151,8 @@ Partial Public Class mFrmSYOHN_Get
 
                         ' The Tag values mark which field a box belongs to. From and To of one
                         ' field use neighbouring numbers, 10 and 11 here.
-                        txt店舗F.Tag = 10
-                        txt店舗T.Tag = 11
+                        txt店舗F.Tag = C_店舗F
+                        txt店舗T.Tag = C_店舗T
 
                         ' This widens the header band: intStartLine keeps the smallest Top and
                         ' intEndLine the largest Top + Height of any placed From box.
@@ -192,7 +191,7 @@ Partial Public Class mFrmSYOHN_Get
                 Case 2
                     If gudt項目Data(i).mintFlag = 1 Then
                         lbl部門.Left = gudt項目Data(i).mintPosX
-                        txt部門F.Left = gudt項目Data(i).mintPosX + 120
+                        txt部門F.Left = gudt項目Data(i).mintPosX + C_Left_FrTx
                         cbo部門F.Left = gudt項目Data(i).mintPosX + C_Left_FrCm
                         lbl部門F.Left = gudt項目Data(i).mintPosX + C_Left_FrNm
                         lbl部門から.Left = gudt項目Data(i).mintPosX + C_Left_Kara
@@ -259,8 +258,8 @@ Partial Public Class mFrmSYOHN_Get
                         cbo部門F.MaxLength = gudt項目Data(i).mintNnsMaxByte
                         cbo部門T.MaxLength = gudt項目Data(i).mintNnsMaxByte
 
-                        txt部門F.Tag = 20
-                        txt部門T.Tag = 21
+                        txt部門F.Tag = C_部門F
+                        txt部門T.Tag = C_部門T
 
                         If intStartLine > txt部門F.Top Then intStartLine = txt部門F.Top
                         If intEndLine < txt部門F.Top + txt部門F.Height = True Then
@@ -273,7 +272,7 @@ Partial Public Class mFrmSYOHN_Get
                 Case 3
                     If gudt項目Data(i).mintFlag = 1 Then
                         lblメーカー.Left = gudt項目Data(i).mintPosX
-                        txtメーカーF.Left = gudt項目Data(i).mintPosX + 120
+                        txtメーカーF.Left = gudt項目Data(i).mintPosX + C_Left_FrTx
                         cboメーカーF.Left = gudt項目Data(i).mintPosX + C_Left_FrCm
                         lblメーカーF.Left = gudt項目Data(i).mintPosX + C_Left_FrNm
                         lblメーカーから.Left = gudt項目Data(i).mintPosX + C_Left_Kara
@@ -352,7 +351,7 @@ Partial Public Class mFrmSYOHN_Get
                 Case 4
                     If gudt項目Data(i).mintFlag = 1 Then
                         lblクラス.Left = gudt項目Data(i).mintPosX
-                        txtクラスF.Left = gudt項目Data(i).mintPosX + 120
+                        txtクラスF.Left = gudt項目Data(i).mintPosX + C_Left_FrTx
                         cboクラスF.Left = gudt項目Data(i).mintPosX + C_Left_FrCm
                         lblクラスF.Left = gudt項目Data(i).mintPosX + C_Left_FrNm
                         lblクラスから.Left = gudt項目Data(i).mintPosX + C_Left_Kara
@@ -435,7 +434,7 @@ Partial Public Class mFrmSYOHN_Get
                         ' The date, shelf and report rows have no combo box or name label. They
                         ' have only the From box, the から label and the To box.
                         lbl登録日付.Left = gudt項目Data(i).mintPosX
-                        txt登録日付F.Left = gudt項目Data(i).mintPosX + 120
+                        txt登録日付F.Left = gudt項目Data(i).mintPosX + C_Left_FrTx
                         lbl登録日付から.Left = gudt項目Data(i).mintPosX + C_Left_Kara
                         txt登録日付T.Left = gudt項目Data(i).mintPosX + C_Left_ToTx
 
@@ -496,7 +495,7 @@ Partial Public Class mFrmSYOHN_Get
                 Case 6
                     If gudt項目Data(i).mintFlag = 1 Then
                         lbl棚番号.Left = gudt項目Data(i).mintPosX
-                        txt棚番号F.Left = gudt項目Data(i).mintPosX + 120
+                        txt棚番号F.Left = gudt項目Data(i).mintPosX + C_Left_FrTx
                         lbl棚番号から.Left = gudt項目Data(i).mintPosX + C_Left_Kara
                         txt棚番号T.Left = gudt項目Data(i).mintPosX + C_Left_ToTx
 
@@ -556,7 +555,7 @@ Partial Public Class mFrmSYOHN_Get
                         ' The product name is a single box with no range, so it gets only the odd
                         ' tab index and no To side.
                         lbl商品名.Left = gudt項目Data(i).mintPosX
-                        txt商品名.Left = gudt項目Data(i).mintPosX + 120
+                        txt商品名.Left = gudt項目Data(i).mintPosX + C_Left_FrTx
 
                         lbl商品名.Top = gudt項目Data(i).mintPosY
                         txt商品名.Top = gudt項目Data(i).mintPosY
@@ -601,7 +600,7 @@ Partial Public Class mFrmSYOHN_Get
                         ' Item number is a single box with a note label at the name offset. This
                         ' slot never sets mTxtBox, so it can't become the initial-focus box.
                         lbl商品番号.Left = gudt項目Data(i).mintPosX
-                        txt商品番号.Left = gudt項目Data(i).mintPosX + 120
+                        txt商品番号.Left = gudt項目Data(i).mintPosX + C_Left_FrTx
                         lbl商品番号Memo.Left = gudt項目Data(i).mintPosX + C_Left_FrNm
 
                         lbl商品番号.Top = gudt項目Data(i).mintPosY
@@ -639,7 +638,7 @@ Partial Public Class mFrmSYOHN_Get
                 Case 9
                     If gudt項目Data(i).mintFlag = 1 Then
                         lbl仕入.Left = gudt項目Data(i).mintPosX
-                        txt仕入F.Left = gudt項目Data(i).mintPosX + 120
+                        txt仕入F.Left = gudt項目Data(i).mintPosX + C_Left_FrTx
                         cbo仕入F.Left = gudt項目Data(i).mintPosX + C_Left_FrCm
                         lbl仕入F.Left = gudt項目Data(i).mintPosX + C_Left_FrNm
                         lbl仕入から.Left = gudt項目Data(i).mintPosX + C_Left_Kara
@@ -719,7 +718,7 @@ Partial Public Class mFrmSYOHN_Get
                 Case 10
                     If gudt項目Data(i).mintFlag = 1 Then
                         lblカラー.Left = gudt項目Data(i).mintPosX
-                        txtカラーF.Left = gudt項目Data(i).mintPosX + 120
+                        txtカラーF.Left = gudt項目Data(i).mintPosX + C_Left_FrTx
                         cboカラーF.Left = gudt項目Data(i).mintPosX + C_Left_FrCm
                         lblカラーF.Left = gudt項目Data(i).mintPosX + C_Left_FrNm
                         lblカラーから.Left = gudt項目Data(i).mintPosX + C_Left_Kara
@@ -800,7 +799,7 @@ Partial Public Class mFrmSYOHN_Get
                 Case 11
                     If gudt項目Data(i).mintFlag = 1 Then
                         lblサイズ.Left = gudt項目Data(i).mintPosX
-                        txtサイズF.Left = gudt項目Data(i).mintPosX + 120
+                        txtサイズF.Left = gudt項目Data(i).mintPosX + C_Left_FrTx
                         cboサイズF.Left = gudt項目Data(i).mintPosX + C_Left_FrCm
                         lblサイズF.Left = gudt項目Data(i).mintPosX + C_Left_FrNm
                         lblサイズから.Left = gudt項目Data(i).mintPosX + C_Left_Kara
@@ -879,7 +878,7 @@ Partial Public Class mFrmSYOHN_Get
                 Case 12
                     If gudt項目Data(i).mintFlag = 1 Then
                         lblカラー名.Left = gudt項目Data(i).mintPosX
-                        txtカラー名F.Left = gudt項目Data(i).mintPosX + 120
+                        txtカラー名F.Left = gudt項目Data(i).mintPosX + C_Left_FrTx
                         txtカラー名T.Left = gudt項目Data(i).mintPosX + C_Left_ToTx
 
                         lblカラー名.Top = gudt項目Data(i).mintPosY
@@ -928,7 +927,7 @@ Partial Public Class mFrmSYOHN_Get
                         txtカラー名F.MaxLength = gudt項目Data(i).mintNnsMaxByte
                         txtカラー名T.MaxLength = gudt項目Data(i).mintNnsMaxByte
 
-                        txtカラー名F.Tag = 120
+                        txtカラー名F.Tag = C_カラー名称F
                         txtカラー名T.Tag = C_カラー名称T
 
                         If intStartLine > txtカラー名F.Top Then intStartLine = txtカラー名F.Top
@@ -940,7 +939,7 @@ Partial Public Class mFrmSYOHN_Get
                 Case 13
                     If gudt項目Data(i).mintFlag = 1 Then
                         lblサイズ名.Left = gudt項目Data(i).mintPosX
-                        txtサイズ名F.Left = gudt項目Data(i).mintPosX + 120
+                        txtサイズ名F.Left = gudt項目Data(i).mintPosX + C_Left_FrTx
                         txtサイズ名T.Left = gudt項目Data(i).mintPosX + C_Left_ToTx
 
                         lblサイズ名.Top = gudt項目Data(i).mintPosY
@@ -997,7 +996,7 @@ Partial Public Class mFrmSYOHN_Get
                 Case 14
                     If gudt項目Data(i).mintFlag = 1 Then
                         lbl品番.Left = gudt項目Data(i).mintPosX
-                        txt品番F.Left = gudt項目Data(i).mintPosX + 120
+                        txt品番F.Left = gudt項目Data(i).mintPosX + C_Left_FrTx
                         lbl品番F.Left = gudt項目Data(i).mintPosX + C_Left_FrNm
                         lbl品番から.Left = gudt項目Data(i).mintPosX + C_Left_Kara
                         txt品番T.Left = gudt項目Data(i).mintPosX + C_Left_ToTx
@@ -1067,7 +1066,7 @@ Partial Public Class mFrmSYOHN_Get
                 Case 15
                     If gudt項目Data(i).mintFlag = 1 Then
                         lblレポート.Left = gudt項目Data(i).mintPosX
-                        txtレポートF.Left = gudt項目Data(i).mintPosX + 120
+                        txtレポートF.Left = gudt項目Data(i).mintPosX + C_Left_FrTx
                         lblレポートから.Left = gudt項目Data(i).mintPosX + C_Left_Kara
                         txtレポートT.Left = gudt項目Data(i).mintPosX + C_Left_ToTx
 

@@ -441,7 +441,7 @@ Partial Public Class mFrmSYOHN_Get
     Private Sub CntFP_cntFkey_Down(ByVal e As Integer) Handles CntFP.cntFkey_Down
 
         Select Case e
-            Case 1
+            Case F終了
                 ' The connection is closed only when this form opened it.
                 If gblnDBOpen = True Then
                     gobjCommDB.mcnnMate.Close()
@@ -450,12 +450,12 @@ Partial Public Class mFrmSYOHN_Get
                 gblnOutFlag = False
                 Me.Close()
                 Exit Sub
-            Case 3
+            Case F中止
                 Call subProC_Cancel()
-            Case 11               '実行処理
+            Case F検索               '実行処理
                 Call subSearch_Syori()    'QUERY処理
                 Exit Sub
-            Case 12                                         '更新   F12
+            Case F選択                                         '更新   F12
                 Call subOutData_Set()
                 mblnOutFlag = True
                 Me.Close()

@@ -26,7 +26,7 @@ Partial Public Class mFrmSYOHN_Get
 
         Else
             Select Case intI
-                Case 1, 3, 11, 12
+                Case F終了, F中止, F検索, F選択
                     mblnChk_Cancel = True
                 Case Else
 
