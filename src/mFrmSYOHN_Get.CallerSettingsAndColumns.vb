@@ -26,45 +26,43 @@ Partial Public Class mFrmSYOHN_Get
         ' *  戻り値 :
         ' ******************************************************************************
         Dim i As Integer
-        Dim j As Integer
         ' Only the first half of the items is copied. The `/` gives a fractional result and CInt
         ' rounds it to the nearest even integer, so a maximum of 5 gives 2 and a maximum of 7
         ' gives 4. Both arrays are read from index 1.
         For i = 1 To CInt(mintMax_項目 / 2)
-            j = i
             Select Case 検索項目Data(i).gintSet
                 Case Get_Form.WHERE, Get_Form.USER_SET1
                     Select Case i
                         ' Items 12 to 14 carry their initial range as strings. Every other item
                         ' carries it as a number.
                         Case 12 To 14   '仕入先
-                            gudt項目Data(j).mstrInitFrom = 検索項目Data(i).mstrInitFrom
-                            gudt項目Data(j).mstrInitTo = 検索項目Data(i).mstrInitTo
+                            gudt項目Data(i).mstrInitFrom = 検索項目Data(i).mstrInitFrom
+                            gudt項目Data(i).mstrInitTo = 検索項目Data(i).mstrInitTo
                         Case Else
-                            gudt項目Data(j).mlngInitFrom = 検索項目Data(i).mlngInitFrom
-                            gudt項目Data(j).mlngInitTo = 検索項目Data(i).mlngInitTo
+                            gudt項目Data(i).mlngInitFrom = 検索項目Data(i).mlngInitFrom
+                            gudt項目Data(i).mlngInitTo = 検索項目Data(i).mlngInitTo
                     End Select
             End Select
 
             ' Items set to WHERE receive only their initial values. Items set to USER_SET1 also
             ' receive their whole layout and input settings.
             If 検索項目Data(i).gintSet = Get_Form.USER_SET1 Then
-                gudt項目Data(j).mstrName = 検索項目Data(i).mstrName '項目名称
-                gudt項目Data(j).mintFlag = 検索項目Data(i).mintFlag '使用区分
-                gudt項目Data(j).mintKey = 検索項目Data(i).mintKey  'キー区分
-                gudt項目Data(j).mintPosX = 検索項目Data(i).mintPosX 'ラベルｘ座標
-                gudt項目Data(j).mintPosY = 検索項目Data(i).mintPosY 'ラベルｙ座標
-                gudt項目Data(j).mintIndex = 検索項目Data(i).mintIndex '行インデックス
-                gudt項目Data(j).mintTabStop = 検索項目Data(i).mintTabStop 'TABSTOP 0=しない -1=する
-                gudt項目Data(j).mintHome = 検索項目Data(i).mintHome
-                gudt項目Data(j).mintOrder = 検索項目Data(i).mintOrder
-                gudt項目Data(j).mintNoteFlag = 検索項目Data(i).mintNoteFlag '同降F
-                gudt項目Data(j).mstrNoteContents = 検索項目Data(i).mstrNoteContents '同行内容
-                gudt項目Data(j).mintToTxtFlag = 検索項目Data(i).mintToTxtFlag '範囲指定
-                gudt項目Data(j).mintNnsMaxByte = 検索項目Data(i).mintNnsMaxByte '入力規制
-                gudt項目Data(j).mintCopyFlag = 検索項目Data(i).mintCopyFlag
-                gudt項目Data(j).mstrMemo1 = 検索項目Data(i).mstrMemo1
-                gudt項目Data(j).mstrMemo2 = 検索項目Data(i).mstrMemo2
+                gudt項目Data(i).mstrName = 検索項目Data(i).mstrName '項目名称
+                gudt項目Data(i).mintFlag = 検索項目Data(i).mintFlag '使用区分
+                gudt項目Data(i).mintKey = 検索項目Data(i).mintKey  'キー区分
+                gudt項目Data(i).mintPosX = 検索項目Data(i).mintPosX 'ラベルｘ座標
+                gudt項目Data(i).mintPosY = 検索項目Data(i).mintPosY 'ラベルｙ座標
+                gudt項目Data(i).mintIndex = 検索項目Data(i).mintIndex '行インデックス
+                gudt項目Data(i).mintTabStop = 検索項目Data(i).mintTabStop 'TABSTOP 0=しない -1=する
+                gudt項目Data(i).mintHome = 検索項目Data(i).mintHome
+                gudt項目Data(i).mintOrder = 検索項目Data(i).mintOrder
+                gudt項目Data(i).mintNoteFlag = 検索項目Data(i).mintNoteFlag '同降F
+                gudt項目Data(i).mstrNoteContents = 検索項目Data(i).mstrNoteContents '同行内容
+                gudt項目Data(i).mintToTxtFlag = 検索項目Data(i).mintToTxtFlag '範囲指定
+                gudt項目Data(i).mintNnsMaxByte = 検索項目Data(i).mintNnsMaxByte '入力規制
+                gudt項目Data(i).mintCopyFlag = 検索項目Data(i).mintCopyFlag
+                gudt項目Data(i).mstrMemo1 = 検索項目Data(i).mstrMemo1
+                gudt項目Data(i).mstrMemo2 = 検索項目Data(i).mstrMemo2
             End If
 
         Next i
@@ -82,7 +80,6 @@ Partial Public Class mFrmSYOHN_Get
         ' *  説明   :
         ' *  戻り値 :
         ' ******************************************************************************
-        Dim i As Integer
         Dim j As Integer
         Dim dtTemp As DataTable
         '
@@ -99,15 +96,14 @@ Partial Public Class mFrmSYOHN_Get
         ' The parent copy stops at item 25, so items 26 to 28 always keep their current global
         ' settings.
         For j = 1 To C_レポートコード
-            i = j
-            If gudt表示Data(i).mintFlag = 1 Then
+            If gudt表示Data(j).mintFlag = 1 Then
                 Dim dr As DataRow = gdtbDisplay.NewRow
                 ' CODE keeps the item number so the grid step can choose that item's format.
                 dr.Item("CODE") = j
-                dr.Item("TEXT") = gudt表示Data(i).mstrText.Trim
-                dr.Item("DATA") = gudt表示Data(i).mstrData.Trim
-                dr.Item("POS") = gudt表示Data(i).mintPos
-                dr.Item("WIDTH") = gudt表示Data(i).mintWidth
+                dr.Item("TEXT") = gudt表示Data(j).mstrText.Trim
+                dr.Item("DATA") = gudt表示Data(j).mstrData.Trim
+                dr.Item("POS") = gudt表示Data(j).mintPos
+                dr.Item("WIDTH") = gudt表示Data(j).mintWidth
                 gdtbDisplay.Rows.Add(dr)
             End If
         Next j
@@ -185,16 +181,14 @@ Partial Public Class mFrmSYOHN_Get
         ' *  戻り値 :
         ' ******************************************************************************
         Dim i As Integer
-        Dim j As Integer
         For i = 1 To C_売価抜き
-            j = i
             ' Unlike the search copy, USER_SET1 items are not taken here.
             If 表示項目Data(i).gintSet = Get_Form.WHERE Then
-                gudt表示Data(j).mstrText = 表示項目Data(i).mstrText '項目名称
-                gudt表示Data(j).mstrData = 表示項目Data(i).mstrData 'データ項目名 
-                gudt表示Data(j).mintFlag = 表示項目Data(i).mintFlag '使用区分
-                gudt表示Data(j).mintPos = 表示項目Data(i).mintPos 'インデックス
-                gudt表示Data(j).mintWidth = 表示項目Data(i).mintWidth '表示幅
+                gudt表示Data(i).mstrText = 表示項目Data(i).mstrText '項目名称
+                gudt表示Data(i).mstrData = 表示項目Data(i).mstrData 'データ項目名 
+                gudt表示Data(i).mintFlag = 表示項目Data(i).mintFlag '使用区分
+                gudt表示Data(i).mintPos = 表示項目Data(i).mintPos 'インデックス
+                gudt表示Data(i).mintWidth = 表示項目Data(i).mintWidth '表示幅
             End If
         Next i
     End Sub

@@ -105,38 +105,35 @@ Partial Public Class mFrmSYOHN_Get
     Private Sub subラジオボタン定義変換処理(ByVal strData() As String, _
                                          ByVal intI As Integer)
 
-        Dim intIndex As Integer
-
-        intIndex = intI
         ' Once a comma is present, 19 elements (0 to 18) are required, with element 0 unused. The
         ' flag, location and size fields must be numeric for CInt. The four radio buttons each
         ' take a flag, a sum name and a button name, in that order.
         If strData.Length > 1 Then
 
-            gudtラジオボタン項目Data(intIndex).mintFlag = CInt(strData(1))
-            gudtラジオボタン項目Data(intIndex).mstrGbxNm = strData(2)
-            gudtラジオボタン項目Data(intIndex).mintRbnFlag1 = CInt(strData(3))
-            gudtラジオボタン項目Data(intIndex).mstrSumNm1 = strData(4)
-            gudtラジオボタン項目Data(intIndex).mstrRbnNm1 = strData(5)
-            gudtラジオボタン項目Data(intIndex).mintRbnFlag2 = CInt(strData(6))
-            gudtラジオボタン項目Data(intIndex).mstrSumNm2 = strData(7)
-            gudtラジオボタン項目Data(intIndex).mstrRbnNm2 = strData(8)
-            gudtラジオボタン項目Data(intIndex).mintRbnFlag3 = CInt(strData(9))
-            gudtラジオボタン項目Data(intIndex).mstrSumNm3 = strData(10)
-            gudtラジオボタン項目Data(intIndex).mstrRbnNm3 = strData(11)
-            gudtラジオボタン項目Data(intIndex).mintRbnFlag4 = CInt(strData(12))
-            gudtラジオボタン項目Data(intIndex).mstrSumNm4 = strData(13)
+            gudtラジオボタン項目Data(intI).mintFlag = CInt(strData(1))
+            gudtラジオボタン項目Data(intI).mstrGbxNm = strData(2)
+            gudtラジオボタン項目Data(intI).mintRbnFlag1 = CInt(strData(3))
+            gudtラジオボタン項目Data(intI).mstrSumNm1 = strData(4)
+            gudtラジオボタン項目Data(intI).mstrRbnNm1 = strData(5)
+            gudtラジオボタン項目Data(intI).mintRbnFlag2 = CInt(strData(6))
+            gudtラジオボタン項目Data(intI).mstrSumNm2 = strData(7)
+            gudtラジオボタン項目Data(intI).mstrRbnNm2 = strData(8)
+            gudtラジオボタン項目Data(intI).mintRbnFlag3 = CInt(strData(9))
+            gudtラジオボタン項目Data(intI).mstrSumNm3 = strData(10)
+            gudtラジオボタン項目Data(intI).mstrRbnNm3 = strData(11)
+            gudtラジオボタン項目Data(intI).mintRbnFlag4 = CInt(strData(12))
+            gudtラジオボタン項目Data(intI).mstrSumNm4 = strData(13)
 
-            gudtラジオボタン項目Data(intIndex).mstrRbnNm4 = strData(14)
-            gudtラジオボタン項目Data(intIndex).mintLocationX = CInt(strData(15))
-            gudtラジオボタン項目Data(intIndex).mintLocationY = CInt(strData(16))
-            gudtラジオボタン項目Data(intIndex).mintSizeWidth = CInt(strData(17))
-            gudtラジオボタン項目Data(intIndex).mintSizeHeight = CInt(strData(18))
+            gudtラジオボタン項目Data(intI).mstrRbnNm4 = strData(14)
+            gudtラジオボタン項目Data(intI).mintLocationX = CInt(strData(15))
+            gudtラジオボタン項目Data(intI).mintLocationY = CInt(strData(16))
+            gudtラジオボタン項目Data(intI).mintSizeWidth = CInt(strData(17))
+            gudtラジオボタン項目Data(intI).mintSizeHeight = CInt(strData(18))
 
         Else
 
             ' Only the flag is reset. The other fields keep values from any earlier load.
-            gudtラジオボタン項目Data(intIndex).mintFlag = 0
+            gudtラジオボタン項目Data(intI).mintFlag = 0
 
         End If
 
@@ -154,48 +151,45 @@ Partial Public Class mFrmSYOHN_Get
     Private Sub sub各項目定義変換処理(ByVal strData() As String, _
                                       ByVal intI As Integer)
 
-        Dim intNo As Integer
-
-        intNo = intI
         ' Once a comma is present, 19 elements (0 to 18) are required, with element 0 unused.
         ' mstrName is trimmed but mstrNoteContents, mstrMemo1 and mstrMemo2 keep their spaces.
         If strData.Length > 1 Then
 
             '※ オプション使用項目
-            gudt項目Data(intNo).mstrName = strData(1).Trim
-            gudt項目Data(intNo).mintFlag = CInt(strData(2))
-            gudt項目Data(intNo).mintKey = CInt(strData(3))
-            gudt項目Data(intNo).mintPosX = CInt(strData(4))
-            gudt項目Data(intNo).mintPosY = CInt(strData(5))
-            gudt項目Data(intNo).mintIndex = CInt(strData(6))
-            gudt項目Data(intNo).mintTabStop = CInt(strData(7))
-            gudt項目Data(intNo).mintHome = CInt(strData(8))
-            gudt項目Data(intNo).mintOrder = CInt(strData(9))
-            gudt項目Data(intNo).mintNoteFlag = CInt(strData(10))
+            gudt項目Data(intI).mstrName = strData(1).Trim
+            gudt項目Data(intI).mintFlag = CInt(strData(2))
+            gudt項目Data(intI).mintKey = CInt(strData(3))
+            gudt項目Data(intI).mintPosX = CInt(strData(4))
+            gudt項目Data(intI).mintPosY = CInt(strData(5))
+            gudt項目Data(intI).mintIndex = CInt(strData(6))
+            gudt項目Data(intI).mintTabStop = CInt(strData(7))
+            gudt項目Data(intI).mintHome = CInt(strData(8))
+            gudt項目Data(intI).mintOrder = CInt(strData(9))
+            gudt項目Data(intI).mintNoteFlag = CInt(strData(10))
 
-            gudt項目Data(intNo).mstrNoteContents = strData(11)
-            gudt項目Data(intNo).mintToTxtFlag = CInt(strData(12))
+            gudt項目Data(intI).mstrNoteContents = strData(11)
+            gudt項目Data(intI).mintToTxtFlag = CInt(strData(12))
 
             '２項処理   2002.11.28
             If intI = 12 OrElse _
                 intI = 13 OrElse _
                     intI = 14 Then
-                gudt項目Data(intNo).mstrInitFrom = strData(13)
-                gudt項目Data(intNo).mstrInitTo = strData(14)
+                gudt項目Data(intI).mstrInitFrom = strData(13)
+                gudt項目Data(intI).mstrInitTo = strData(14)
             Else
-                gudt項目Data(intNo).mlngInitFrom = CLng(strData(13))
-                gudt項目Data(intNo).mlngInitTo = CLng(strData(14))
+                gudt項目Data(intI).mlngInitFrom = CLng(strData(13))
+                gudt項目Data(intI).mlngInitTo = CLng(strData(14))
             End If
-            gudt項目Data(intNo).mintNnsMaxByte = CInt(strData(15))
-            gudt項目Data(intNo).mintCopyFlag = CInt(strData(16))
-            gudt項目Data(intNo).mstrMemo1 = strData(17)
-            gudt項目Data(intNo).mstrMemo2 = strData(18)
+            gudt項目Data(intI).mintNnsMaxByte = CInt(strData(15))
+            gudt項目Data(intI).mintCopyFlag = CInt(strData(16))
+            gudt項目Data(intI).mstrMemo1 = strData(17)
+            gudt項目Data(intI).mstrMemo2 = strData(18)
 
         Else
 
             ' Only the flag is reset. Name, position, initial values and copy flag keep what an
             ' earlier load put there.
-            gudt項目Data(intNo).mintFlag = 0
+            gudt項目Data(intI).mintFlag = 0
 
         End If
 
@@ -211,22 +205,19 @@ Partial Public Class mFrmSYOHN_Get
     Private Sub sub各表示定義変換処理(ByVal strData() As String, _
                                       ByVal intI As Integer)
 
-        Dim intNo As Integer
-
-        intNo = intI
         ' Element 0 of each definition is never read; fields start at index 1. A value without a
         ' comma splits into one element and only clears the flag. A value with a comma must carry
         ' elements 1 to 5, and 3 to 5 must convert with CInt, or the load throws.
         If strData.Length > 1 Then
 
-            gudt表示Data(intNo).mstrText = strData(1).Trim
-            gudt表示Data(intNo).mstrData = strData(2).Trim
-            gudt表示Data(intNo).mintFlag = CInt(strData(3))
-            gudt表示Data(intNo).mintPos = CInt(strData(4))
-            gudt表示Data(intNo).mintWidth = CInt(strData(5))
+            gudt表示Data(intI).mstrText = strData(1).Trim
+            gudt表示Data(intI).mstrData = strData(2).Trim
+            gudt表示Data(intI).mintFlag = CInt(strData(3))
+            gudt表示Data(intI).mintPos = CInt(strData(4))
+            gudt表示Data(intI).mintWidth = CInt(strData(5))
         Else
 
-            gudt表示Data(intNo).mintFlag = 0
+            gudt表示Data(intI).mintFlag = 0
 
         End If
 

@@ -6,7 +6,6 @@ Partial Public Class mFrmSYOHN_Get
     Inherits System.Windows.Forms.Form
 
     Public Sub New()
-        xmlTop_Note = C_原価込み
         mblnMultiSelect = False
         mbln初期表示 = False
         mblnTaxMode = False
@@ -548,9 +547,6 @@ Partial Public Class mFrmSYOHN_Get
 
     Private Function fcGet_Exec() As Boolean
 
-        Dim lngCnt As Decimal
-        lngCnt = 0
-
         With gobjCommDB
             ' Message 37 shows during the query, and Refresh paints it before the blocking call.
             If .FncGET_MSG(37, 37) = True Then
@@ -571,8 +567,6 @@ Partial Public Class mFrmSYOHN_Get
             mDBTable = gobjSYOHN.mDBTable
 
             dgvDisplay.Visible = False
-
-            lngCnt = CInt(mDBTable.Rows.Count)
 
             ' With no rows, the grid is emptied and F12 turned off on the panel, so no row of an
             ' earlier search can be chosen; the grid stays hidden.
@@ -600,12 +594,12 @@ Partial Public Class mFrmSYOHN_Get
 ROW_CNT_SOSA:
 
 
-                Dim mintDipRoc As Integer
+                Dim intDispRows As Integer
                 ' The row count that fits is the grid height over the header height, truncated. A
                 ' height of 400 and a header of 20 give 20. Twenty or more rows exceed 19, so the
                 ' grid widens by 18 pixels to 788.
-                mintDipRoc = CInt(Int(mintgdvDisplayHight / dgvDisplay.ColumnHeadersHeight))
-                If mDBTable.Rows.Count > mintDipRoc - 1 Then
+                intDispRows = CInt(Int(mintgdvDisplayHight / dgvDisplay.ColumnHeadersHeight))
+                If mDBTable.Rows.Count > intDispRows - 1 Then
                     dgvDisplay.Width = 788
                 Else
                     dgvDisplay.Width = 770
@@ -626,7 +620,7 @@ ROW_CNT_SOSA:
 
     End Function
 
-    Private Sub dgvbody_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDisplay.CellDoubleClick
+    Private Sub dgvDisplay_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDisplay.CellDoubleClick
         'セルダブルクリック時処理
 
         Call subOutData_Set()
@@ -640,7 +634,7 @@ ROW_CNT_SOSA:
     End Sub
 
 
-    Private Sub dgvbody_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvDisplay.KeyDown
+    Private Sub dgvDisplay_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvDisplay.KeyDown
         'キーダウン時処理
         If e.KeyCode = Keys.Enter Then
             Call subOutData_Set()
@@ -652,13 +646,10 @@ ROW_CNT_SOSA:
     End Sub
 
     Private Sub subOutData_Set()
-        Dim mstrLoan As String
-
-        ' The grid must have a column named by this definition entry, and a current row. F12 is
+        ' The grid must have the column that display entry 1 names, and a current row. F12 is
         ' enabled only when the grid has rows.
-        mstrLoan = gudt表示Data(1).mstrData
         gblnOutFlag = True
-        glngOutJAN = dgvDisplay.CurrentRow.Cells(mstrLoan).Value
+        glngOutJAN = dgvDisplay.CurrentRow.Cells(gudt表示Data(1).mstrData).Value
         Me.Close()
     End Sub
 
@@ -698,12 +689,9 @@ ROW_CNT_SOSA:
 
         'フォーカスを受けたテキストボックスに応じたメモを右下に表示
 
-        Dim intLoan As Integer
-
         ' The tag is divided as a floating value and Int floors it, so tags 30 to 39 all pick
         ' gudt項目Data(3). Entry 0 holds the screen title.
-        intLoan = Int(intTag / 10)
-        lblMemo1.Text = gudt項目Data(intLoan).mstrMemo1
+        lblMemo1.Text = gudt項目Data(Int(intTag / 10)).mstrMemo1
 
     End Sub
 

@@ -168,7 +168,6 @@ Partial Public Class mFrmSYOHN_Get
     Private intSaveMakerWidth As Integer
     Private intSaveTenpoLeft As Integer
     Private intSaveTenpoWidth As Integer
-    Private xmlTop_Note As Integer
     Private intStartLine As Integer
     Private intEndLine As Integer
     Private intSaveBumonLeft As Integer
