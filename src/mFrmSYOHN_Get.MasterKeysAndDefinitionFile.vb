@@ -76,73 +76,73 @@ Partial Public Class mFrmSYOHN_Get
 						txt店舗F.Text = Format(.mlngOutCD, "####0")
 						lbl店舗F.Text = gFrmMs_Get.mstrOutNM
 						' Moves focus past the filled box so entry continues with the next field.
-						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
+						Call Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 					Case C_店舗T
 						txt店舗T.Text = Format(.mlngOutCD, "####0")
 						lbl店舗T.Text = gFrmMs_Get.mstrOutNM
-						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
+						Call Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 						
 					Case C_部門F
 						txt部門F.Text = Format(.mlngOutCD, "####0")
 						lbl部門F.Text = gFrmMs_Get.mstrOutNM
-						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
+						Call Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 					Case C_部門T
 						txt部門T.Text = Format(.mlngOutCD, "####0")
 						lbl部門T.Text = gFrmMs_Get.mstrOutNM
-						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
+						Call Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 						
 					Case C_メーカーF
 						txtメーカーF.Text = Format(.mlngOutCD, "####0")
 						lblメーカーF.Text = gFrmMs_Get.mstrOutNM
-						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
+						Call Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 					Case C_メーカーT
 						txtメーカーT.Text = Format(.mlngOutCD, "####0")
 						lblメーカーT.Text = gFrmMs_Get.mstrOutNM
-						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
+						Call Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 					Case C_クラスF
 						txtクラスF.Text = Format(.mlngOutCD, "####0")
 						lblクラスF.Text = gFrmMs_Get.mstrOutNM
-						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
+						Call Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 					Case C_クラスT
 						txtクラスT.Text = Format(.mlngOutCD, "####0")
 						lblクラスT.Text = gFrmMs_Get.mstrOutNM
-						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
+						Call Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 					Case C_仕入先F
 						txt仕入F.Text = Format(.mlngOutCD, "####0")
 						lbl仕入F.Text = gFrmMs_Get.mstrOutNM
-						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
+						Call Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 					Case C_仕入先T
 						txt仕入T.Text = Format(.mlngOutCD, "####0")
 						lbl仕入T.Text = gFrmMs_Get.mstrOutNM
-						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
+						Call Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 						
 					Case C_カラー番号F
 						txtカラーF.Text = Format(.mlngOutCD, "####0")
 						lblカラーF.Text = gFrmMs_Get.mstrOutNM
-						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
+						Call Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 					Case C_カラー番号T
 						txtカラーT.Text = Format(.mlngOutCD, "####0")
 						lblカラーT.Text = gFrmMs_Get.mstrOutNM
-						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
+						Call Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 					Case C_サイズ番号F
 						txtサイズF.Text = Format(.mlngOutCD, "####0")
 						lblサイズF.Text = gFrmMs_Get.mstrOutNM
-						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
+						Call Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 					Case C_サイズ番号T
 						txtサイズT.Text = Format(.mlngOutCD, "####0")
 						lblサイズT.Text = gFrmMs_Get.mstrOutNM
-						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
+						Call Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 						
 					Case C_品番F
 						' Item numbers are string codes, so they are copied as text rather than
 						' formatted as numbers.
 						txt品番F.Text = .mstrOutCD.Trim()
 						lbl品番F.Text = gFrmMs_Get.mstrOutNM
-						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
+						Call Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 					Case C_品番T
 						txt品番T.Text = .mstrOutCD
 						lbl品番T.Text = gFrmMs_Get.mstrOutNM
-						Call Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
+						Call Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 						
 				End Select
 				
@@ -156,11 +156,11 @@ Partial Public Class mFrmSYOHN_Get
 		
 		Dim mintCDKey As Integer
 		Dim FrmMs As frmMASTER_GET.mfrmMASTER_GET
-		Dim Select_Renamed As Integer
+		Dim intMaster As Integer
 		
 		' Always 5, so only the one branch below runs.
-		Select_Renamed = 5
-		Select Case Select_Renamed
+		intMaster = 5
+		Select Case intMaster
 			Case 5
 				Select Case intTag
 					Case C_部門F
@@ -208,10 +208,10 @@ Partial Public Class mFrmSYOHN_Get
 								Case C_部門F
 									txt部門F.Text = Format(.mlngOutCD, "###0")
 									
-									Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
+									Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 								Case C_部門T
 									txt部門T.Text = Format(.mlngOutCD, "###0")
-									Me.SelectNextControl((Me.ActiveControl), True, True, True, True)
+									Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 							End Select
 						End If
 					Else

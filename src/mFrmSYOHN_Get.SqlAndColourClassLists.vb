@@ -5,7 +5,7 @@ Partial Public Class mFrmSYOHN_Get
     Private Function FncSQL_Item() As String
         Dim i As Integer
         Dim i項目数 As Integer
-        Dim drwa As DataRow
+        Dim drw As DataRow
         Dim intコード As Integer
         Dim strデータ As String
         Dim strSQL As String
@@ -18,9 +18,9 @@ Partial Public Class mFrmSYOHN_Get
         ' Each row of gdtbDisplay adds one column. CODE picks the column and DATA becomes its
         ' alias, so DATA must be a valid Oracle alias. An empty table leaves just " SELECT ".
         For i = 0 To i項目数
-            drwa = gdtbDisplay.Rows(i)
-            intコード = drwa("CODE")
-            strデータ = drwa("DATA")
+            drw = gdtbDisplay.Rows(i)
+            intコード = drw("CODE")
+            strデータ = drw("DATA")
 
             If i <> 0 Then
                 strSQL = strSQL & " ,"
@@ -449,11 +449,11 @@ Partial Public Class mFrmSYOHN_Get
     End Sub
 
     Private Sub cboカラーF_SelectionChangeCommited(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboカラーF.SelectionChangeCommitted
-        Dim drwa As DataRow
+        Dim drw As DataRow
 
         ' The row is read by SelectedIndex, so the combo's item order must match gdtbColor's row
         ' order.
-        drwa = gdtbColor.Rows(cboカラーF.SelectedIndex)
+        drw = gdtbColor.Rows(cboカラーF.SelectedIndex)
 
         With cboカラーF
             .SetBounds(intSaveColorLeft, .Top, intSaveColorWidth, .Height)
@@ -461,8 +461,8 @@ Partial Public Class mFrmSYOHN_Get
         End With
 
         ' "####0" keeps at least one digit, so code 0 shows as "0".
-        txtカラーF.Text = Format(CLng(drwa("CD")), "####0")
-        lblカラーF.Text = drwa("NM").ToString
+        txtカラーF.Text = Format(CLng(drw("CD")), "####0")
+        lblカラーF.Text = drw("NM").ToString
         ' Focus moves on from the code box, not into it, so the chosen code is not typed over.
         SelectNextControl(CType(txtカラーF, Control), True, True, True, True)
 
@@ -486,18 +486,18 @@ Partial Public Class mFrmSYOHN_Get
     End Sub
 
     Private Sub cboカラーT_SelectionChangeCommited(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboカラーT.SelectionChangeCommitted
-        Dim drwa As DataRow
+        Dim drw As DataRow
 
-        drwa = gdtbColor.Rows(cboカラーT.SelectedIndex)
+        drw = gdtbColor.Rows(cboカラーT.SelectedIndex)
 
         With cboカラーT
             .SetBounds(intSaveColorLeft, .Top, intSaveColorWidth, .Height)
             .Refresh()
         End With
 
-        txtカラーT.Text = Format(CInt(drwa("CD")), "####0")
+        txtカラーT.Text = Format(CInt(drw("CD")), "####0")
 
-        lblカラーT.Text = drwa("NM").ToString
+        lblカラーT.Text = drw("NM").ToString
 
         SelectNextControl(CType(txtカラーT, Control), True, True, True, True)
 
@@ -539,17 +539,17 @@ Partial Public Class mFrmSYOHN_Get
     End Sub
 
     Private Sub cboクラスF_SelectionChangeCommited(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboクラスF.SelectionChangeCommitted
-        Dim drwa As DataRow
+        Dim drw As DataRow
 
-        drwa = gdtbClass.Rows(cboクラスF.SelectedIndex)
+        drw = gdtbClass.Rows(cboクラスF.SelectedIndex)
 
         With cboクラスF
             .SetBounds(intSaveClassLeft, .Top, intSaveClassWidth, .Height)
             .Refresh()
         End With
 
-        txtクラスF.Text = Format(CLng(drwa("CD")), "####0")
-        lblクラスF.Text = drwa("NM").ToString
+        txtクラスF.Text = Format(CLng(drw("CD")), "####0")
+        lblクラスF.Text = drw("NM").ToString
         SelectNextControl(CType(txtクラスF, Control), True, True, True, True)
 
     End Sub
