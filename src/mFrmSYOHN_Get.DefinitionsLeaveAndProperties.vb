@@ -4,10 +4,6 @@ Option Explicit On
 Partial Public Class mFrmSYOHN_Get
     Inherits System.Windows.Forms.Form
 
-#Region "Windows フォーム デザイナで生成されたコード "
-
-#End Region
-
 #Region " Xmlデータ変換処理 "
 
     '***************************************************************************

@@ -16,7 +16,7 @@ Partial Public Class mFrmSYOHN_Get
     Inherits System.Windows.Forms.Form
 
 
-#Region "SQL作成処理"
+#Region "検索項目設定処理"
 
     ''' <summary>
     ''' 検索画面項目設定

@@ -1,7 +1,7 @@
 Partial Public Class mFrmSYOHN_Get
     Inherits System.Windows.Forms.Form
 
-#Region " Dim "
+#Region " SQL作成処理 "
     Private Function FncSQL_Item() As String
         Dim i As Integer
         Dim i項目数 As Integer
