@@ -154,7 +154,7 @@ Partial Public Class mFrmSYOHN_Get
 	
 	Private Sub SubEnd_Key_Down(ByVal intTag As Integer)
 		
-		Dim mintCDKey As Integer
+		Dim intCDKey As Integer
 		Dim FrmMs As frmMASTER_GET.mfrmMASTER_GET
 		Dim intMaster As Integer
 		
@@ -169,12 +169,12 @@ Partial Public Class mFrmSYOHN_Get
 						If txt部門F.Text = vbNullString Then
 							txt部門F.Text = "0"
 						End If
-						mintCDKey = CInt(txt部門F.Text)
+						intCDKey = CInt(txt部門F.Text)
 					Case C_部門T
 						If txt部門T.Text = vbNullString Then
 							txt部門T.Text = "0"
 						End If
-						mintCDKey = CInt(txt部門T.Text)
+						intCDKey = CInt(txt部門T.Text)
 				End Select
 				
 				FrmMs = gFrmMs_Get
@@ -185,11 +185,11 @@ Partial Public Class mFrmSYOHN_Get
 					
 					' A department code above 0 shows classifications restricted to that
 					' department; otherwise the department list opens first.
-					If mintCDKey > 0 Then
+					If intCDKey > 0 Then
 						.mblnInCond1_Flag = True
 						.mstrInCond1_Name = "分類:"
-						.mlngInCond1_From = mintCDKey
-						.mlngInCond1_To = mintCDKey
+						.mlngInCond1_From = intCDKey
+						.mlngInCond1_To = intCDKey
 						' Height is set only in this branch, so the shared dialog keeps this
 						' height for later lookups as well.
 						.Height = 500

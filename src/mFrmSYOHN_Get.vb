@@ -289,7 +289,6 @@ Partial Public Class mFrmSYOHN_Get
     '　戻値：　
     '************************************************************************************************
     Public Sub subGetTenpoNM()
-        Dim pstrSQL As String = ""
         Dim pudcKEY(0) As DataColumn
 
         With gdtbTenpo
@@ -324,7 +323,6 @@ Partial Public Class mFrmSYOHN_Get
 
     Private Sub subGetBumonNM()
         '  変数部品コード用テーブル
-        Dim pstrSQL As String = ""
         Dim pudcKEY(0) As DataColumn
 
         '  部品コード用テーブルへの情報項目のセット
@@ -351,7 +349,6 @@ Partial Public Class mFrmSYOHN_Get
 
     Private Sub subGetMakerNM()
         '  変数部品コード用テーブル
-        Dim pstrSQL As String = ""
         Dim pudcKEY(0) As DataColumn
 
         '  部品コード用テーブルへの情報項目のセット
@@ -377,7 +374,6 @@ Partial Public Class mFrmSYOHN_Get
 
     Private Sub subGetClassNM()
         '  変数部品コード用テーブル
-        Dim pstrSQL As String = ""
         Dim pudcKEY(0) As DataColumn
 
         '  部品コード用テーブルへの情報項目のセット
@@ -403,7 +399,6 @@ Partial Public Class mFrmSYOHN_Get
 
     Private Sub subGetSiireNM()
         '  変数部品コード用テーブル
-        Dim pstrSQL As String = ""
         Dim pudcKEY(0) As DataColumn
 
         '  部品コード用テーブルへの情報項目のセット
@@ -430,7 +425,6 @@ Partial Public Class mFrmSYOHN_Get
 
     Private Sub subGetcolorNM()
         '  変数部品コード用テーブル
-        Dim pstrSQL As String = ""
         Dim pudcKEY(0) As DataColumn
 
         '  部品コード用テーブルへの情報項目のセット
@@ -462,7 +456,6 @@ Partial Public Class mFrmSYOHN_Get
 
     Private Sub subGetSizeNM()
         '  変数部品コード用テーブル
-        Dim pstrSQL As String = ""
         Dim pudcKEY(0) As DataColumn
 
         '  部品コード用テーブルへの情報項目のセット
